@@ -1,0 +1,21 @@
+Public Class frmflashsim1
+    
+    Private Sub butclose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butclose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmflashsim1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Dim Cancel As Boolean = e.Cancel
+        ' Only user closes, including the Close button, reach this branch; Windows shutdown or
+        ' application exit skip it.
+        If e.CloseReason = CloseReason.UserClosing Then
+
+            Me.Dispose(False)
+        End If
+    End Sub
+
+    Private Sub frmflashsim1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+        ' Starts the simulation when the form loads, before it is first shown.
+        NetworkplusSimulator1.call_simulator()
+    End Sub
+End Class
