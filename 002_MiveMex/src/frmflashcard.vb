@@ -1,16 +1,16 @@
 Imports System.Data.OleDb
-Public Class frmsimletflashcard
+Public Class frmflashcard
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
-    Private Sub butclose_Click(sender As Object, e As EventArgs) Handles butclose.Click
+    Public Sub butclose_Click(sender As Object, e As EventArgs) Handles butclose.Click
         Me.Close()
         Me.Dispose(False)
     End Sub
 
-    Private Sub frmsimletflashcard_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmflashcard_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If gblnResOpen = True Or gblnrevbutclk = True Then
             Me.Text = "Explanation"
         End If

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class frmsimletflashcard
+Partial Class frmflashcard
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -22,9 +22,10 @@ Partial Class frmsimletflashcard
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmsimletflashcard))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmflashcard))
         Me.txtexpln = New System.Windows.Forms.TextBox()
         Me.butclose = New System.Windows.Forms.Button()
+        Me.lbltime = New System.Windows.Forms.Label()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -53,12 +54,24 @@ Partial Class frmsimletflashcard
         Me.butclose.Text = "&Close"
         Me.butclose.UseVisualStyleBackColor = False
         '
+        'lbltime
+        '
+        Me.lbltime.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.lbltime.AutoSize = True
+        Me.lbltime.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbltime.Location = New System.Drawing.Point(3, 336)
+        Me.lbltime.Name = "lbltime"
+        Me.lbltime.Size = New System.Drawing.Size(39, 16)
+        Me.lbltime.TabIndex = 5
+        Me.lbltime.Text = "Time"
+        '
         'TableLayoutPanel1
         '
         Me.TableLayoutPanel1.ColumnCount = 1
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.Controls.Add(Me.txtexpln, 0, 0)
         Me.TableLayoutPanel1.Controls.Add(Me.butclose, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lbltime, 0, 1)
         Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
@@ -68,7 +81,7 @@ Partial Class frmsimletflashcard
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(544, 365)
         Me.TableLayoutPanel1.TabIndex = 5
         '
-        'frmsimletflashcard
+        'frmflashcard
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -77,7 +90,7 @@ Partial Class frmsimletflashcard
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MinimumSize = New System.Drawing.Size(560, 403)
-        Me.Name = "frmsimletflashcard"
+        Me.Name = "frmflashcard"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Flash Card"
         Me.TableLayoutPanel1.ResumeLayout(False)
@@ -89,4 +102,5 @@ Partial Class frmsimletflashcard
     Friend WithEvents txtexpln As Windows.Forms.TextBox
     Friend WithEvents butclose As Windows.Forms.Button
     Friend WithEvents TableLayoutPanel1 As Windows.Forms.TableLayoutPanel
+    Friend WithEvents lbltime As Windows.Forms.Label
 End Class
