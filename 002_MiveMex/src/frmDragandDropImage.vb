@@ -191,7 +191,7 @@ Public Class frmDragandDropImage
             intctltops(UBound(intctltops)) = lblQuestion.Top
 
             ReDim Preserve intctltops(UBound(intctltops) + 1)
-            PicboxQuestion.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & dr!ImgPathType1)
+            PicboxQuestion.Image = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, dr!ImgPathType1))
             ' AutoSize makes the box match the image pixels, so the stored placeholder coordinates
             ' line up with the diagram.
             PicboxQuestion.SizeMode = PictureBoxSizeMode.AutoSize
@@ -251,7 +251,7 @@ Public Class frmDragandDropImage
             lbldragans(i).Left = dr!CtlLeft
             lbldragans(i).Width = dr!CtlWidth
             lbldragans(i).Height = dr!CtlHeight
-            lbldragans(i).Text = "PlaceHolder"
+            lbldragans(i).Text = "Placeholder"
             lbldragans(i).AllowDrop = True
             AddHandler lbldragans(i).DragDrop, AddressOf Me.lbldragans_dragdrop
             AddHandler lbldragans(i).DragEnter, AddressOf Me.lbldragans_dragenter
@@ -542,7 +542,7 @@ Again:
             Me.picboxcorans.Visible = True
             ' The same image is loaded again so the correct labels can sit at the same
             ' coordinates.
-            picboxcorans.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & dr!ImgPathType1)
+            picboxcorans.Image = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, dr!ImgPathType1))
             picboxcorans.SizeMode = PictureBoxSizeMode.AutoSize
             picboxcorans.Top = lblrevcorans.Top + lblrevcorans.Height + 25
             intlblcoranstops(UBound(intlblcoranstops)) = picboxcorans.Top

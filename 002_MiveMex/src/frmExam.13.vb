@@ -246,14 +246,14 @@ Partial Public Class frmexam
         ' set with a different directory prefix, or is Nothing, neither branch runs. When the
         ' white image is shown, the light (Snow) scheme is applied and the black image takes its
         ' place.
-        If pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+        If pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg") Then
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             Call changefrom_blacktowhite()
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
-        ElseIf pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+        ElseIf pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg") Then
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             Call changefrom_whitetoblack()
         End If
@@ -262,8 +262,8 @@ Partial Public Class frmexam
     Private Sub mnufullscreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnufullscreen.Click
         ' Always enters full screen, unlike picfullscreen_Click, which toggles. Setting Tag to the
         ' normal-screen image makes the next picture click take the branch back to normal mode.
-        picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-        picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+        picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg")
+        picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg"))
         ' Me.Text is stored in simsubqtyp before the full-screen routine runs, the same order used
         ' in picfullscreen_Click.
         simsubqtyp = Me.Text
@@ -274,14 +274,14 @@ Partial Public Class frmexam
     End Sub
 
     Private Sub pictogglecolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictogglecolor.Click
-        If pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+        If pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg") Then
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             Call changefrom_blacktowhite()
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
-        ElseIf pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+        ElseIf pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg") Then
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             Call changefrom_whitetoblack()
         End If
@@ -291,16 +291,16 @@ Partial Public Class frmexam
     Private Sub picfullscreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picfullscreen.Click
         ' The branch is chosen by the image path in Tag. The image shown names the mode a click
         ' switches to, so the normal-screen image means full screen is active now.
-        If picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+        If picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg") Then
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
             Call proctosetdefvalues()
 
             gstrscreenmode = "normalscreen"
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
-        ElseIf picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+        ElseIf picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg") Then
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg"))
             simsubqtyp = Me.Text
             Call proctosetscreenforfullmode()
             gstrscreenmode = "fullscreen"

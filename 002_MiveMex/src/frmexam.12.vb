@@ -283,13 +283,13 @@ Partial Class frmexam
         Select Case strQuestType
             Case Is = "S" & "IM"
 
-                Dim frmsimulator As New frmsimulator
+                My.Forms.frmsimulator = Nothing
                 frmsimulator.ShowDialog()
 
             Case Is = "SM" & "L"
                 Cursor = Cursors.WaitCursor
 
-                Dim frmsimlet As New frmsimlet
+                My.Forms.frmsimlet = Nothing
                 frmsimlet.ShowDialog()
 
                 Cursor = Cursors.Default
@@ -579,7 +579,7 @@ Partial Class frmexam
 
                     Dim tempPath As String
                     ' Exhibit paths are relative to the application directory.
-                    tempPath = My.Application.Info.DirectoryPath & "\" & strexhibitpath
+                    tempPath = IO.Path.Combine(My.Application.Info.DirectoryPath, strexhibitpath)
                     pictestletques.Load(tempPath)
 
                     pictestletques.SizeMode = PictureBoxSizeMode.AutoSize

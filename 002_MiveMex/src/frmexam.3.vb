@@ -138,9 +138,9 @@ Partial Public Class frmexam
         If e.KeyCode = Keys.Escape Then
             ' Escape acts only in full screen, which this Tag path marks. It switches back to
             ' normal screen and updates the saved mode.
-            If picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg" Then
-                picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-                picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            If picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg") Then
+                picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+                picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
                 proctosetdefvalues()
                 gstrscreenmode = "normalscreen"
                 ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
@@ -192,37 +192,37 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub disp_screencoloranddisplaymode()
         If gstrfontcolor = "black" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
 
         ElseIf gstrfontcolor = "snow" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         ElseIf gstrfontcolor = "" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         End If
         ' An empty screen mode is treated as normal screen.
         If gstrscreenmode = "fullscreen" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Normal Screen Mode")
             simsubqtyp = Me.Text
             proctosetscreenforfullmode()
         ElseIf gstrscreenmode = "normalscreen" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         ElseIf gstrscreenmode = "" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         End If
@@ -233,35 +233,35 @@ Partial Public Class frmexam
     ''' </summary>
     Private Sub proctoset_screencoloranddisplaymode()
         If gstrfontcolor = "snow" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         ElseIf gstrfontcolor = "black" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\togglewhite.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\togglewhite.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "togglewhite.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_whitetoblack()
         ElseIf gstrfontcolor = "" Then
-            pictogglecolor.Tag = My.Application.Info.DirectoryPath & "\toggleblack.jpg"
-            pictogglecolor.Load(My.Application.Info.DirectoryPath & "\toggleblack.jpg")
+            pictogglecolor.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg")
+            pictogglecolor.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "toggleblack.jpg"))
             ToolTip1.SetToolTip(pictogglecolor, "Toggle Font Color")
             changefrom_blacktowhite()
         End If
         If gstrscreenmode = "fullscreen" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\normalscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\normalscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "normalscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Normal Screen Mode")
             simsubqtyp = Me.Text
             proctosetscreenforfullmode()
         ElseIf gstrscreenmode = "normalscreen" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         ElseIf gstrscreenmode = "" Then
-            picfullscreen.Tag = My.Application.Info.DirectoryPath & "\fullscreen.jpg"
-            picfullscreen.Load(My.Application.Info.DirectoryPath & "\fullscreen.jpg")
+            picfullscreen.Tag = IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg")
+            picfullscreen.Load(IO.Path.Combine(My.Application.Info.DirectoryPath, "fullscreen.jpg"))
             ToolTip1.SetToolTip(picfullscreen, "Full Screen Mode")
             proctosetdefvalues()
         End If

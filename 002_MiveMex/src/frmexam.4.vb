@@ -300,7 +300,7 @@ Partial Public Class frmexam
             butnotes.Enabled = True
             ' correct.gif must be in the application folder, because Image.FromFile throws when
             ' the file is missing.
-            butnotes.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+            butnotes.Image = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "correct.gif"))
             butnotes.ImageAlign = ContentAlignment.MiddleRight
         Else
             butnotes.Enabled = False
@@ -337,7 +337,7 @@ Partial Public Class frmexam
             intscsubqid = drdfedchscmqus(0)
             strscq = drdfedchscmqus(1)
             nooftestqus = drdfedchscmqus(2)
-            strimgpath = Image.FromFile(My.Application.Info.DirectoryPath & "\" & drdfedchscmqus(3))
+            strimgpath = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, drdfedchscmqus(3)))
         End If
         drdfedchscmqus.Close()
         pictestletques.Visible = True

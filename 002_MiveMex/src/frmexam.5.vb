@@ -376,7 +376,7 @@ Partial Public Class frmexam
             butnotes.Enabled = True
             ' FromFile throws FileNotFoundException if correct.gif is missing from the
             ' application folder.
-            butnotes.Image = System.Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+            butnotes.Image = System.Drawing.Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "correct.gif"))
             butnotes.ImageAlign = ContentAlignment.MiddleRight
         Else
             butnotes.Enabled = False

@@ -453,7 +453,7 @@ Partial Public Class frmexam
         ' beforehand. "NA" means no note.
         If drnotes.HasRows Then
             If drnotes.Item(0) <> "NA" Then
-                butnotes.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\correct.gif")
+                butnotes.Image = Image.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "correct.gif"))
                 butnotes.ImageAlign = ContentAlignment.MiddleRight
             Else
                 butnotes.Image = Nothing

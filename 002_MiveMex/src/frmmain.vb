@@ -28,7 +28,7 @@ Public Class frmmain
             ' Drive letter of the install folder, e.g. "C" for C:\Exam; a UNC path yields "\".
             Dim strDrive As String = My.Application.Info.DirectoryPath.Substring(0, 1)
             If dllform.IsMainValid(M_strCode, App_path(), strDrive) = True Then
-                Dim newfrm As New frmsingleuser
+                Dim newfrm As Form = If(gblnmuser, CType(New frmmultiuserlogin, Form), New frmsingleuser)
                 newfrm.Show()
                 Me.Dispose(False)
             Else

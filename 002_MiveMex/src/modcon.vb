@@ -113,6 +113,7 @@ Module modcon
             ' under App_path.
             con = New OleDbConnection("provider=microsoft.jet.oledb.4.0;Data Source=" & App_path() & "\networkplus-Quatetro.mdb;Persist Security Info=True;Jet OLEDB:Database Password=YOUR_DB_PASSWORD")
             con.Open()
+            procto_disploginscreen()
         Catch ex As Exception
             ' On failure a message is shown and con is left closed. The fetch routines reopen it
             ' when State is 0 (Closed).
