@@ -1,32 +1,32 @@
 Imports System.Reflection
 
-''' <summary>
-''' Answers the modal message boxes that the code under test shows: a timer on the test's UI thread
-''' finds the open message box, records its text and closes it with the given answer.
-''' </summary>
-Public Class Dialogs
-    Implements IDisposable
-
-    Private ReadOnly tmr As New Timer With {.Interval = 50}
-    Public ReadOnly Texts As New List(Of String)
-    Public Answer As DialogResult
-
-    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.OK)
-        Me.Answer = answer
-        AddHandler tmr.Tick, AddressOf Tick
-        tmr.Start()
-    End Sub
-
-    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                Texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = Answer
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tmr.Dispose()
-    End Sub
-End Class
+' The message boxes that the code under test shows are modal; the tests answer them from a timer.
+Public Module Dialogs
+    ' Runs act on this thread while a WinForms timer records each message box that opens as
+    ' "caption|text" and presses its first button (Mono shows MsgBox as a MessageBoxForm among the open
+    ' forms). [step] runs on the other ticks with the number of boxes answered, to work inside a modal
+    ' dialog. Ticks do not nest under Mono, so a step must post (BeginInvoke) what may open a box.
+    Public Function Answering(ByVal act As Action, Optional ByVal [step] As Action(Of Integer) = Nothing) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim answered As New HashSet(Of Form)
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso answered.Add(f) Then
+                                       shown.Add(f.Text & "|" & CStr(f.GetType().GetField("msgbox_text", flags).GetValue(f)))
+                                       CType(f.GetType().GetField("buttons", flags).GetValue(f), Button())(0).PerformClick()
+                                       Exit Sub
+                                   End If
+                               Next
+                               If [step] IsNot Nothing Then [step](shown.Count)
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return shown
+    End Function
+End Module

@@ -1,38 +1,12 @@
-Imports System.Reflection
-
 ' The activation program (003): its main form frmReg, and frmEmail's input rules.
 ' Tests that read ProductInfo.mdb need the OleDb stand-in and the installed database.
 Public Class RegistrationTests
-    ' Runs action while a timer on this thread closes every message box that opens (under Mono a
-    ' message box is a Form in Application.OpenForms with its text in msgbox_text), and returns
-    ' "caption|text" of each.
-    Private Shared Function CloseMessages(ByVal action As Action) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   If text IsNot Nothing Then
-                                       seen.Add(f.Text & "|" & CStr(text.GetValue(f)))
-                                       f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
     ' A new default frmReg, shown as the program shows it (a missing database only costs a message).
     Private Shared Function ShowReg() As Registration.frmReg
         Registration.My.Forms.frmEmail = Nothing
         Registration.My.Forms.frmReg = Nothing
         Dim frm As Registration.frmReg = Registration.My.Forms.frmReg
-        CloseMessages(Sub() frm.Show())
+        Answering(Sub() frm.Show())
         Return frm
     End Function
 
@@ -53,7 +27,7 @@ Public Class RegistrationTests
                            End Sub
         t.Start()
         Try
-            Assert.Empty(CloseMessages(Sub() Registration.My.Application.Run(New String() {})))
+            Assert.Empty(Answering(Sub() Registration.My.Application.Run(New String() {})))
         Finally
             t.Dispose()
         End Try
@@ -71,7 +45,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub ProductIdIsMiveMexs()
         ' Both programs must give the vendor the same ID for this machine.
-        Assert.Empty(CloseMessages(Sub() MiveMex.modcon.procto_accdatabase()))
+        Assert.Empty(Answering(Sub() MiveMex.modcon.procto_accdatabase()))
         Using frm As New Registration.frmReg
             Assert.Equal(MiveMex.modcon.GetProdID(), frm.GetProdID())
         End Using
@@ -95,7 +69,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub DemoNextWithoutExamProgramSaysSoAndComesBack()
         Dim frm As Registration.frmReg = ShowReg()
-        Dim seen As List(Of String) = CloseMessages(Sub() frm.cmdNext.PerformClick())
+        Dim seen As List(Of String) = Answering(Sub() frm.cmdNext.PerformClick())
         Assert.Single(seen)
         Assert.EndsWith("networkplus-Examsim-User.exe", seen(0))
         Assert.True(frm.Visible)
@@ -110,7 +84,7 @@ Public Class RegistrationTests
         frm.TextBox2.Text = "CD34"
         frm.TextBox3.Text = "EF56"
         frm.TextBox4.Text = "GH78"
-        Dim seen As List(Of String) = CloseMessages(Sub() frm.cmdActivate.PerformClick())
+        Dim seen As List(Of String) = Answering(Sub() frm.cmdActivate.PerformClick())
         Assert.Equal({"Activation key Error|Activation Key Error.You can use 'Print To File' option for manual activation"}, seen)
         Assert.True(frm.Visible)
         frm.Close()

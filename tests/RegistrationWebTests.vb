@@ -6,7 +6,7 @@ Public Class RegistrationWebTests
     Public Sub ContinueIsRefused()
         Dim frm As Registration.frmEmail = Registration.My.MyProject.Forms.frmEmail
         frm.Show()
-        Dim shown As List(Of String) = WebTests.Answering(Sub() frm.cmdActFullVer.PerformClick())
+        Dim shown As List(Of String) = Answering(Sub() frm.cmdActFullVer.PerformClick())
         frm.Dispose()
         Assert.Equal({"Activation Key Not Requested|Please request for the activation key first using above form"}, shown)
     End Sub
