@@ -22,8 +22,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbCommand
-        Implements IDisposable
-
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
@@ -53,9 +51,6 @@ Namespace Global.System.Data.OleDb
                 Return New OleDbDataReader(cmd.ExecuteReader())
             End Using
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
 
         Friend Function ToSqlite() As SqliteCommand
             ' Odd entries are the quoted literals and bracketed names, which are left as they are.

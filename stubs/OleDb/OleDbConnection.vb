@@ -6,9 +6,7 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
     Public Class OleDbConnection
-        Implements IDisposable
-
-        Public Property ConnectionString As String
+        Private ConnectionString As String
         Friend Sqlite As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
@@ -40,10 +38,6 @@ Namespace Global.System.Data.OleDb
         Public Sub Close()
             If Sqlite IsNot Nothing Then Sqlite.Close()
             Sqlite = Nothing
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 End Namespace

@@ -7,8 +7,6 @@ Imports Mono.Data.Sqlite
 
 Namespace Global.System.Data.OleDb
     Public Class OleDbDataReader
-        Implements IDisposable
-
         Private names As New List(Of String)
         Private rows As New List(Of Object())
         Private pos As Integer = -1
@@ -55,10 +53,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             rows.Clear()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 End Namespace
