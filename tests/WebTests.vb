@@ -73,5 +73,8 @@ Public Class WebTests
         Dim kept As String = File.ReadAllText(FilesIn("errorlogs").Single(Function(f) File.ReadAllText(f).Contains(token)))
         Assert.StartsWith("Title: web test " & token, kept)
         Assert.Contains("StackTrace: ", kept)
+        ' The machine's lines come from the WMI stand-in.
+        Assert.Matches("OS Version: \d+(\.\d+)+ SP 0\.0", kept)
+        Assert.Contains("OS bits: " & IntPtr.Size * 8 & "-bit", kept)
     End Sub
 End Class
