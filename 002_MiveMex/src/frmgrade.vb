@@ -1048,7 +1048,7 @@ ch:
         Else
             strfilename = gstrsuser & "_" & strday & "_" & strtime
         End If
-        Dim cmdcheckfilename As New OleDb.OleDbCommand("SELECT count(*) FROM ResultsBrief where FileName = ? ", con)
+        Dim cmdcheckfilename As New OleDb.OleDbCommand("SELECT count(*) FROM " & If(gblnmuser, "Muser_ResultsBrief", "ResultsBrief") & " where FileName = ? ", con)
         cmdcheckfilename.Parameters.AddWithValue("@FileName", strfilename)
         Dim objcheckfilename As OleDb.OleDbDataReader
         objcheckfilename = cmdcheckfilename.ExecuteReader
