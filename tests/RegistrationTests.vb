@@ -45,7 +45,7 @@ Public Class RegistrationTests
     <Fact>
     Public Sub ProductIdIsMiveMexs()
         ' Both programs must give the vendor the same ID for this machine.
-        Assert.Empty(Answering(Sub() MiveMex.modcon.procto_accdatabase()))
+        Db.Fresh()
         Using frm As New Registration.frmReg
             Assert.Equal(MiveMex.modcon.GetProdID(), frm.GetProdID())
         End Using
