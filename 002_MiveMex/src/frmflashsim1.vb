@@ -6,12 +6,8 @@ Public Class frmflashsim1
 
     Private Sub frmflashsim1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = e.Cancel
-        ' Only user closes, including the Close button, reach this branch; Windows shutdown or
-        ' application exit skip it.
-        If e.CloseReason = CloseReason.UserClosing Then
-
-            Me.Dispose(False)
-        End If
+        ' The form is shown with ShowDialog, which only hides it on close. It is not disposed
+        ' here: under Mono a modal form disposed while closing never ends its modal loop.
     End Sub
 
     Private Sub frmflashsim1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
