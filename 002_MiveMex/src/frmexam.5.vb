@@ -233,7 +233,7 @@ Partial Public Class frmexam
         buttesimqus = sender
         Select Case strQuestType
             Case "TL"
-                If gblnrevbutclk = False Or gblnResOpen = False Then
+                If gblnrevbutclk = False And gblnResOpen = False Then
                     ' Runs before scsubqid is reassigned, while it still holds the
                     ' sub-question being left.
                     save_Testlettypequesans()
