@@ -26,6 +26,13 @@ Partial Public Class frmexam
     Private Sub save_Testlettypequesans()
         Dim i, anssel As Integer
 
+        ' The sub-question's stored selection is cleared first, so an option changed or unticked
+        ' since it was stored does not stay selected.
+        Dim cmdclr As New OleDbCommand("update Testlet_ScAns set AnsSel=0 where Qid=? and SubQid=?", con)
+        cmdclr.Parameters.AddWithValue("@Qid", gintqid)
+        cmdclr.Parameters.AddWithValue("@SubQid", scsubqid)
+        cmdclr.ExecuteNonQuery()
+
         If subqtype = "S" Then 'if subquestion type is single choice
 
             For i = 0 To UBound(rdotestsim) 'Check which of the answer is selected of all the radio option array rdotestsim and store that answer selected
@@ -319,11 +326,16 @@ Partial Public Class frmexam
         Dim ctr As Integer
         For ctr = 0 To 9
             If lbldragtype2ans(ctr).Visible Then
-                ' Only the visible labels are cleared. The database is not changed here.
+                ' Only the visible labels are cleared.
                 lbldragtype2ans(ctr).Text = ""
                 lbldragtype2ans(ctr).BackColor = Color.LightGray
             End If
         Next
+        ' The stored answers are cleared too: save_dragtype3ans does not write empty labels, so they
+        ' would otherwise come back.
+        Dim cmd As New OleDbCommand("update DragNDrop1 set AnsSel=Null where Qid=?", con)
+        cmd.Parameters.AddWithValue("@Qid", gintqid)
+        cmd.ExecuteNonQuery()
     End Sub
 
     Private Sub show_singletypeans()

@@ -285,12 +285,18 @@ Public Class frmsimlet
 
     ''' <summary>
     ''' Each checked option is stored with AnsSel equal to its own AnsId, so a nonzero AnsSel marks
-    ''' a selection. Options that are not checked are not written. Clearing AnsSel is done only by
-    ''' deselectans and procto_unchecksimletans.
+    ''' a selection. The sub-question's options are cleared before the checked ones are written.
     ''' </summary>
     Private Sub save_Simlettypequesans()
         Dim i As Integer
         Dim ansid As Integer
+
+        ' The sub-question's stored selection is cleared first, so an option changed or unticked
+        ' since it was stored does not stay selected.
+        Dim cmdclr As New OleDbCommand("update Simlet_Ans set AnsSel=0 where Qid=? and SubQid=?", con)
+        cmdclr.Parameters.AddWithValue("@Qid", gintqid)
+        cmdclr.Parameters.AddWithValue("@SubQid", simsubqid)
+        cmdclr.ExecuteNonQuery()
 
         If simsubqtyp = "S" Then
             For i = 0 To UBound(rdotestsim)
