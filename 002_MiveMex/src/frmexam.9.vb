@@ -272,6 +272,9 @@ Partial Public Class frmexam
         ' Only the first open child window found here is closed. Its flag is cleared before its
         ' close handler is called. The grade report then opens in the same window state and this
         ' form is disposed.
+        ' The answer and bookmark of the question shown are saved first, as End Exam saves them.
+        insert_bookmarktable()
+        insertupdatetables(strQuestType)
         If mblnExhClk Then
 
             mblnExhClk = False
