@@ -823,8 +823,9 @@ lab1:
         frmexam.mintCurQuesInd = HdrInd
         frmexam.procfor_datagrdreviewclk(HdrInd)
         frmexam.Show()
-        ' The form is disposed only after frmexam has been given the index and shown.
-        MyBase.Dispose()
+        ' The list closes only after frmexam has been given the index and shown. It is closed, not
+        ' disposed: under Mono a modal form disposed in its loop leaves the exam window disabled.
+        Me.Close()
     End Sub
     Private Sub butendexam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         frmexam.butexit_Click(frmexam.butexit, New System.EventArgs())
