@@ -226,6 +226,21 @@ Public Class ScreenTests
         again.cbousername.SelectedIndex = 0
         Assert.Equal("pw1", again.txtpasswd.Text)
         Assert.True(again.chkrempass.Checked)
+        ' File > Exit asks as the Exit button does and ends the program.
+        Assert.Equal({"MiveMex|Do you want to exit?"}, Answering(Sub() Assert.True(Exits(AddressOf again.mnuexit.PerformClick))))
+    End Sub
+
+    ' Multi-user: Log out opens the multi-user login again, and in exam mode any exam can be picked.
+    <Fact>
+    Public Sub MultiUserLogoutAndExamChoice()
+        LoginFirst(MultiUserLogin()).mnulogout.PerformClick()
+        Assert.Null(OpenForm(Of frmsingleuser)())
+        Dim fm As frmmode = LoginFirst(OpenForm(Of frmmultiuserlogin)())
+        fm.rdoexammode.PerformClick()
+        Assert.True(Made(Of RadioButton)(fm, "rdoexam1").CanSelect)
+        Made(Of RadioButton)(fm, "rdoexam1").PerformClick()
+        fm.butnext.PerformClick()
+        Assert.Equal("Exam2", MiveMex.My.Forms.frmexam.Text)
     End Sub
 
     ' Issue 5: the account buttons open their screens only with the administrator's password.
@@ -289,23 +304,26 @@ Public Class ScreenTests
     <Fact>
     Public Sub AccountsAreEditedAndRemoved()
         Dim ml As frmmultiuserlogin = MultiUserLogin()
-        Db.Execute("insert into multiuser_login (candid,candname,emailid,passwd) values (2,'carol','carol@example.org','pw2')")
+        Db.Execute("insert into multiuser_login (candid,candname,emailid,passwd) values (2,'carol','carol@example.org','pw2'),(3,'dave','dave@example.org','pw3')")
         Dim shown As List(Of String) = Answering(
             Sub()
                 ml.butedituseract.PerformClick()
                 Dim fe As frmeditremoveuseract = OpenForm(Of frmeditremoveuseract)()
                 Dim grid As DataGridView = fe.dgeditremuseract
-                Assert.Equal(2, grid.Rows.Count)
+                Assert.Equal(3, grid.Rows.Count)
+                grid.Rows(0).Cells(3).Value = ""
+                fe.butedit.PerformClick()
+                Assert.Equal("pw1", Query("select passwd from multiuser_login where candid=1"))
                 grid.Rows(0).Cells(3).Value = "new1"
                 fe.butedit.PerformClick()
-                grid.CurrentCell = grid.Rows(1).Cells(1)
+                ' The row header picks the row; the current cell stays where it was.
                 grid.ClearSelection()
                 grid.Rows(1).Selected = True
                 fe.butdelete.PerformClick()
-                Assert.Equal(1, grid.Rows.Count)
+                Assert.Equal({"bob", "dave"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))
             End Sub, AdminTyping("admin123"))
-        Assert.Equal({"MiveMex|User account updated successfully", "MiveMex|Do you want to delete a row"}, shown)
-        Assert.Equal("1|bob|bob@example.org|new1", Query("select group_concat(candid||'|'||candname||'|'||emailid||'|'||passwd) from multiuser_login"))
+        Assert.Equal({"MiveMex|Password cannot be blank", "MiveMex|User account updated successfully", "MiveMex|Do you want to delete a row"}, shown)
+        Assert.Equal("1|bob|bob@example.org|new1,3|dave|dave@example.org|pw3", Query("select group_concat(candid||'|'||candname||'|'||emailid||'|'||passwd) from multiuser_login"))
     End Sub
 
     ' J7: shows the stored values, "Show defaults" brings back AdminDef's, OK saves; the new start
@@ -326,6 +344,7 @@ Public Class ScreenTests
                 fc.txtnoofqusperexam.Text = "5"
                 fc.txtpasspercentage.Text = "80"
                 fc.chkreview.Checked = False
+                fc.chklearnmode.Checked = False
                 fc.BeginInvoke(New MethodInvoker(AddressOf fc.butok.PerformClick))
             End Sub)
         Assert.Equal("2,10,70,90,900,True,10", seen)
@@ -335,6 +354,9 @@ Public Class ScreenTests
         Dim shownMode As frmmode = OpenForm(Of frmmode)()
         Assert.NotNull(Made(Of RadioButton)(shownMode, "rdoexam3"))
         Assert.Null(Made(Of RadioButton)(shownMode, "rdoexam4"))
+        Assert.Single(Application.OpenForms.OfType(Of frmmode)(), Function(f) f.Visible)
+        ' Learn Mode is off: the start screen opens in Exam Mode.
+        Assert.True(shownMode.rdoexammode.Checked AndAlso Not shownMode.rdolearnmode.Enabled AndAlso shownMode.panelselexam.Enabled)
     End Sub
 
     <Fact>
@@ -363,6 +385,7 @@ Public Class ScreenTests
                 End If
             End Sub)
         Assert.Equal(cases.Select(Function(c) c(2)), shown)
+        Assert.Single(Application.OpenForms.OfType(Of frmmode)(), Function(f) f.Visible)
         Assert.Equal("10|70|900|90|300|2", Query("select NofQues||'|'||PassPercentage||'|'||MaxScore||'|'||MaxTime||'|'||BeginScore||'|'||Exams from AdminConfig"))
     End Sub
 

@@ -62,7 +62,7 @@ Public Class frmeditremoveuseract
 
             pid = dgeditremuseract.Rows(i).Cells(0).Value
 
-            If IsDBNull(dgeditremuseract.Rows(i).Cells(1).Value) Then
+            If IsDBNull(dgeditremuseract.Rows(i).Cells(1).Value) OrElse dgeditremuseract.Rows(i).Cells(1).Value = "" Then
                 MsgBox("Candidate name cannot be blank")
                 dgeditremuseract.CurrentCell = dgeditremuseract.Item(1, i)
                 dgeditremuseract.BeginEdit(False)
@@ -71,7 +71,7 @@ Public Class frmeditremoveuseract
 
             candname = dgeditremuseract.Rows(i).Cells(1).Value
 
-            If IsDBNull(dgeditremuseract.Rows(i).Cells(2).Value) Then
+            If IsDBNull(dgeditremuseract.Rows(i).Cells(2).Value) OrElse dgeditremuseract.Rows(i).Cells(2).Value = "" Then
                 MsgBox("email id cannot be blank")
                 dgeditremuseract.CurrentCell = dgeditremuseract.Item(2, i)
                 dgeditremuseract.BeginEdit(False)
@@ -80,7 +80,7 @@ Public Class frmeditremoveuseract
 
             emailid = dgeditremuseract.Rows(i).Cells(2).Value
 
-            If IsDBNull(dgeditremuseract.Rows(i).Cells(3).Value) Then
+            If IsDBNull(dgeditremuseract.Rows(i).Cells(3).Value) OrElse dgeditremuseract.Rows(i).Cells(3).Value = "" Then
                 MsgBox("Password cannot be blank")
                 dgeditremuseract.CurrentCell = dgeditremuseract.Item(3, i)
                 dgeditremuseract.BeginEdit(False)
@@ -136,7 +136,7 @@ Public Class frmeditremoveuseract
                     scmd.Connection = con
                     scmd.ExecuteNonQuery() ' delete the record from database
 
-                    dgeditremuseract.Rows.Remove(dgeditremuseract.CurrentRow) 'remove from the datagrid
+                    CType(dgeditremuseract.Rows(i).DataBoundItem, DataRowView).Delete() 'remove from the datagrid
                 End If
             End If
 

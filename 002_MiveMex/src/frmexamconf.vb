@@ -146,11 +146,8 @@ Public Class frmexamconf
             ' Exams matches the stored NofQues.
             validate_noofquesperexam()
             save_adminconf()
-            Dim frm As New frmmode
-            frm.Show()
-            ' Dispose is used here instead of Close. Close would run FormClosing, which opens
-            ' frmmode again.
-            Me.Dispose()
+            ' Close raises FormClosing with UserClosing, and that handler opens the new frmmode.
+            Me.Close()
         End If
     End Sub
     '

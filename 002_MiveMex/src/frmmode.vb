@@ -22,7 +22,7 @@ Public Class frmmode
         panelselcategory.Enabled = False
         datagrdcustomize.BackgroundColor = Color.FromKnownColor(KnownColor.Control)
         datagrdcustomize.DefaultCellStyle.BackColor = Color.FromKnownColor(KnownColor.Control)
-        rdolearnmode.Checked = True
+        If rdoexammode.Checked Then enablerdobut_inexammode() Else rdolearnmode.Checked = True
         fetchexamname()
         fetch_categorydet()
     End Sub
@@ -113,12 +113,14 @@ Public Class frmmode
                 Next
                 rdofinalexam.Enabled = False
                 rdoexam(0).Checked = True
+                panelselexam.Enabled = False
             ElseIf rdoexammode.Checked = True Then
                 For i = 0 To noofexams - 1
                     rdoexam(i).Enabled = True
                 Next
                 rdofinalexam.Enabled = True
                 rdoexam(0).Checked = True
+                panelselexam.Enabled = True
             End If
         End If
 
@@ -1072,7 +1074,7 @@ Public Class frmmode
     End Sub
 
     Private Sub mnulogout_Click(sender As Object, e As EventArgs) Handles mnulogout.Click
-        Dim usersgf As New frmsingleuser
+        Dim usersgf As Form = If(gblnmuser, CType(New frmmultiuserlogin, Form), New frmsingleuser)
         usersgf.Show()
         Me.Dispose()
     End Sub

@@ -2,7 +2,7 @@ Imports System.Data.OleDb
 
 Public Class frmmultiuserlogin
 
-    Private Sub butexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butexit.Click
+    Private Sub butexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butexit.Click, mnuexit.Click
         If MsgBox("Do you want to exit?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Application.Exit()
         End If
