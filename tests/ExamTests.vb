@@ -397,6 +397,8 @@ Public Class ExamTests
         Assert.Equal("1:Yes:MistyRose 2:Yes:0 3:No:0", grid)
         ' Row 5 opens question 5; each retake walks only its own questions.
         Assert.Equal({"5 5 of 20", "1 1 of 1", "1 1 of 1", "3 1 of 18", "4 2 of 18", "2 1 of 19", "3 2 of 19"}, visits)
+        ' The retakes show each question's own bookmark, so only question 1 stays bookmarked.
+        Assert.Equal("1", Screens.Query("select group_concat(QId) from BookMarkExam"))
     End Sub
 
     <Fact>
@@ -490,7 +492,6 @@ Public Class ExamTests
 
     <Fact>
     Public Sub SimletFlashCardShowsTheExplanationAndTheClockReachesTheCard()
-        Db.Execute("update Questions set Expln='The gateway must be in the PC''s own subnet.' where QId=5")
         Dim card As frmflashcard = Nothing
         Dim fe As frmexam = Nothing
         Answering(Sub()
@@ -512,7 +513,8 @@ Public Class ExamTests
                       GetType(frmexam).GetField("mblnFlashClk", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(fe, True)
                       RunOut(fe)
                   End Sub, AddressOf Drive)
-        Assert.Equal({"Flash Card", "The gateway must be in the PC's own subnet.", "False"}, {card.Text, card.txtexpln.Text, CStr(card.lbltime.Visible)})
+        Assert.Equal({"Flash Card", Screens.Query("select Expln from Questions where QId=5"), "False"}, {card.Text, card.txtexpln.Text, CStr(card.lbltime.Visible)})
+        Assert.StartsWith("The default gateway", card.txtexpln.Text)
         Assert.NotNull(Screens.OpenForm(Of frmgrade)())
     End Sub
 End Class

@@ -399,6 +399,7 @@ Partial Public Class frmexam
 
         remove_controls(strQuestType)
         procto_dispquesandansoption(strqid)
+        If mintrevquessno = 0 Then disp_bookmarkedques()
         Exit Sub
     End Sub
 
@@ -443,6 +444,7 @@ Partial Public Class frmexam
 
         remove_controls(strQuestType)
         procto_dispquesandansoption(strqid)
+        disp_bookmarkedques()
         Exit Sub
     End Sub
 
@@ -520,6 +522,7 @@ Partial Public Class frmexam
 
         remove_controls(strQuestType)
         procto_dispquesandansoption(strqid)
+        disp_bookmarkedques()
         ' Only this review path reapplies the screen colour and display mode after the question is
         ' drawn.
         disp_screencoloranddisplaymode()

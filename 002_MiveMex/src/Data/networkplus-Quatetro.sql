@@ -141,7 +141,8 @@ INSERT INTO Questions VALUES (2, 'Which TWO protocols work at the Transport laye
   'TCP and UDP carry data between applications using port numbers, which is the job of the Transport layer. IP is a Network layer protocol and ARP maps IP addresses to MAC addresses.');
 INSERT INTO Questions VALUES (3, 'Read the scenario and answer the questions about the small office network.', 2, 'Medium', 'TL', 'NA', 'NA');
 INSERT INTO Questions VALUES (4, 'On router R1, enter privileged mode, enter global configuration mode and set the host name of the router to Office1.', 2, 'Medium', 'SIM', 'NA', 'NA');
-INSERT INTO Questions VALUES (5, 'A user cannot reach any web site. Open the simlet and answer the questions about the PC settings.', 4, 'Medium', 'SML', 'NA', 'NA');
+INSERT INTO Questions VALUES (5, 'A user cannot reach any web site. Open the simlet and answer the questions about the PC settings.', 4, 'Medium', 'SML', 'NA',
+  'The default gateway 192.168.2.1 is not in the PC''s own subnet 192.168.1.0/24, so the PC cannot send traffic off the LAN; it must be the router, 192.168.1.1. ipconfig shows the settings and ping tests the path to the gateway.');
 INSERT INTO Questions VALUES (6, 'Drag each device onto its place in the office diagram.', 2, 'Medium', 'DT1', 'NA', 'NA');
 INSERT INTO Questions VALUES (7, 'Match each port number with the protocol that uses it by default.', 1, 'Easy', 'DT2', 'NA',
   'SSH uses TCP port 22, DNS uses port 53 and HTTPS uses TCP port 443.');
@@ -155,7 +156,8 @@ INSERT INTO Questions VALUES (12, 'Which TWO of these are secure protocols for m
   'SSH and HTTPS encrypt the session. Telnet and HTTP send everything, passwords included, as plain text.');
 INSERT INTO Questions VALUES (13, 'Read the scenario and answer the questions about the branch office link.', 4, 'Medium', 'TL', 'NA', 'NA');
 INSERT INTO Questions VALUES (14, 'On switch SW1, enter privileged mode and show the table of learned MAC addresses.', 4, 'Medium', 'SIM', 'NA', 'NA');
-INSERT INTO Questions VALUES (15, 'A new PC cannot join the network. Open the simlet and answer the questions about the cable and the switch port.', 3, 'Medium', 'SML', 'NA', 'NA');
+INSERT INTO Questions VALUES (15, 'A new PC cannot join the network. Open the simlet and answer the questions about the cable and the switch port.', 3, 'Medium', 'SML', 'NA',
+  'The link light stays off when there is no physical link: a cable tester shows a broken wire in a cable made by hand, and a port that is shut down brings no link up either. DNS works far above the link and does not turn the light off.');
 INSERT INTO Questions VALUES (16, 'Drag each address type onto the box that describes it.', 1, 'Medium', 'DT1', 'NA', 'NA');
 INSERT INTO Questions VALUES (17, 'Match each wireless standard with its radio band.', 2, 'Medium', 'DT2', 'NA',
   '802.11b and 802.11g use 2.4 GHz, 802.11ac uses 5 GHz.');
