@@ -316,13 +316,16 @@ Public Class ScreenTests
                 Assert.Equal("pw1", Query("select passwd from multiuser_login where candid=1"))
                 grid.Rows(0).Cells(3).Value = "new1"
                 fe.butedit.PerformClick()
-                ' The row header picks the row; the current cell stays where it was.
+                ' The row header picks the row while its name cell is still being edited.
+                grid.CurrentCell = grid.Rows(1).Cells(1)
+                grid.BeginEdit(False)
                 grid.ClearSelection()
                 grid.Rows(1).Selected = True
                 fe.butdelete.PerformClick()
                 Assert.Equal({"bob", "dave"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)))
+                fe.butedit.PerformClick()
             End Sub, AdminTyping("admin123"))
-        Assert.Equal({"MiveMex|Password cannot be blank", "MiveMex|User account updated successfully", "MiveMex|Do you want to delete a row"}, shown)
+        Assert.Equal({"MiveMex|Password cannot be blank", "MiveMex|User account updated successfully", "MiveMex|Do you want to delete a row", "MiveMex|User account updated successfully"}, shown)
         Assert.Equal("1|bob|bob@example.org|new1,3|dave|dave@example.org|pw3", Query("select group_concat(candid||'|'||candname||'|'||emailid||'|'||passwd) from multiuser_login"))
     End Sub
 

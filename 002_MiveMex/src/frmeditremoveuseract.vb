@@ -144,6 +144,8 @@ Public Class frmeditremoveuseract
 
         If findindex = -1 Then
             MsgBox("Please select a row to delete")
+        Else
+            populate_datagrid() 'show the accounts left (under Mono the grid keeps the deleted row's edit state)
         End If
 
     End Sub
