@@ -517,4 +517,18 @@ Public Class ExamTests
         Assert.StartsWith("The default gateway", card.txtexpln.Text)
         Assert.NotNull(Screens.OpenForm(Of frmgrade)())
     End Sub
+
+    ' A long S question wraps at the width the code gives it and grows to the wrapped text; the first
+    ' answer option starts below that text.
+    <Fact>
+    Public Sub LongQuestionWrapsAndItsOptionsFollowIt()
+        Db.Execute("update Questions set QName='" & String.Concat(Enumerable.Repeat("Which device forwards frames by their MAC address? ", 8)) & "' where QId=1")
+        Answering(Sub()
+                      Dim fe As frmexam = StartExam1()
+                      Dim wrapped As Drawing.Size = TextRenderer.MeasureText(lblmcsaques.Text, lblmcsaques.Font, New Drawing.Size(lblmcsaques.MaximumSize.Width, 0), TextFormatFlags.WordBreak)
+                      Assert.InRange(lblmcsaques.Height, wrapped.Height, Integer.MaxValue)
+                      Assert.InRange(lblmcsaans(0).Top, lblmcsaques.Bottom, Integer.MaxValue)
+                      Assert.InRange(rdomcsa(0).Top, lblmcsaques.Bottom, Integer.MaxValue)
+                  End Sub)
+    End Sub
 End Class

@@ -35,7 +35,7 @@ Partial Class frmDragandDropImage
         Me.lblrevcorans = New System.Windows.Forms.Label()
         Me.picboxcorans = New System.Windows.Forms.PictureBox()
         Me.PicboxQuestion = New System.Windows.Forms.PictureBox()
-        Me.lblQuestion = New System.Windows.Forms.Label()
+        Me.lblQuestion = New wraplabel()
         Me.panelanswer = New System.Windows.Forms.Panel()
         Me.panelusercontrol = New System.Windows.Forms.Panel()
         Me.TableLayoutPanel3 = New System.Windows.Forms.TableLayoutPanel()

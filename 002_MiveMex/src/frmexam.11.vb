@@ -231,7 +231,7 @@ Partial Public Class frmexam
 
         If gblnrevbutclk = True Then
 
-            lblcoransrev = New Label
+            lblcoransrev = New wraplabel
 
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
@@ -284,7 +284,7 @@ Partial Public Class frmexam
 
         If gblnrevbutclk = True Then
 
-            lblcoransrev = New Label
+            lblcoransrev = New wraplabel
 
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
@@ -331,7 +331,7 @@ Partial Public Class frmexam
 
         If gblnResOpen = True Then
 
-            lblcoransrev = New Label
+            lblcoransrev = New wraplabel
 
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True
@@ -376,7 +376,7 @@ Partial Public Class frmexam
 
         If gblnResOpen = True Then
 
-            lblcoransrev = New Label
+            lblcoransrev = New wraplabel
 
             lblcoransrev.Visible = True
             lblcoransrev.AutoSize = True

@@ -343,7 +343,7 @@ Partial Public Class frmexam
         pictestletques.Visible = True
         pictestletques.Image = strimgpath
         pictestletques.SizeMode = PictureBoxSizeMode.AutoSize
-        lbltestletquesdes = New Label()
+        lbltestletquesdes = New wraplabel()
         lbltestletquesdes.Location = New Point(17, 19)
         lbltestletquesdes.Size = New Size(39, 13)
         lbltestletquesdes.AutoSize = True
@@ -353,7 +353,7 @@ Partial Public Class frmexam
         ' A MaximumSize height of 0 leaves the height unlimited, so the AutoSize label wraps at
         ' the panel width minus 50 and grows downward.
         lbltestletquesdes.MaximumSize = New Size(panelques.Width - 50, 0)
-        lbltestletques = New Label
+        lbltestletques = New wraplabel
         lbltestletques.AutoSize = True
         lbltestletques.Size = New Size(39, 13)
         ' Stacking uses the Height the AutoSize label computed from its text, so the Text must be
@@ -414,7 +414,7 @@ Partial Public Class frmexam
         ' sh is a Short, so question text longer than 32,767 characters throws an overflow. The
         ' Size set from it is replaced once AutoSize takes effect.
         Dim sh As Short = Len(CStr(drfetchsimques(1)))
-        lblmcsaques = New Label
+        lblmcsaques = New wraplabel
         lblmcsaques.Location = New Point(17, 19)
         lblmcsaques.Size = New Size(sh, sh)
         lblmcsaques.MaximumSize = New System.Drawing.Size(panelques.Width - 50, 0)
@@ -434,7 +434,7 @@ Partial Public Class frmexam
     Private Sub populatesimletques()
         Dim strsimletques As String = "Please click on the Simlet button to view the question and proceed with answering the question."
         Dim sh As Short = Len(strsimletques)
-        lblmcsaques = New Label
+        lblmcsaques = New wraplabel
         lblmcsaques.Location = New Point(17, 19)
         lblmcsaques.Size = New Size(sh, sh)
         lblmcsaques.AutoSize = True
@@ -471,7 +471,7 @@ Partial Public Class frmexam
             subqtype = drfdtestletsubans(2)
         End If
         drfdtestletsubans.Close()
-        lbltestsimsubques = New Label()
+        lbltestsimsubques = New wraplabel()
         lbltestsimsubques.AutoSize = True
         lbltestsimsubques.Size = New Size(39, 13)
         ' The label is placed 25 pixels below lblselquesnum.
@@ -505,7 +505,7 @@ Partial Public Class frmexam
             simsubqtyp = drfdsimletsubqus("SQtype")
         End If
         drfdsimletsubqus.Close()
-        lbltestsimsubques = New Label()
+        lbltestsimsubques = New wraplabel()
         lbltestsimsubques.AutoSize = True
         lbltestsimsubques.Size = New Size(39, 13)
         lbltestsimsubques.Top = lblselquesnum.Top + lblselquesnum.Height + 25

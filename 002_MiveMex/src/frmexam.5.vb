@@ -445,7 +445,7 @@ Partial Public Class frmexam
         linedispcnt = 0
         explnstr = fetchexplnfromquestbl()
         lenexp = Len(explnstr)
-        lblexplnrev = New System.Windows.Forms.Label
+        lblexplnrev = New wraplabel
         If tmpqtyp = "S" Then
             ' Places the label 20 px under the last answer label, so intansopt must be at
             ' least 1.

@@ -70,7 +70,7 @@ Partial Public Class frmexam
         shlen1 = Len(CStr(odrselrecord(1)))
 
         'Create label for showing the question
-        lblmcsaques = New Label
+        lblmcsaques = New wraplabel
         'label will be placed 14 pixel to the right of question name caption in the left pane
         lblmcsaques.Location = New Point(17, 19)
 
@@ -141,7 +141,7 @@ Partial Public Class frmexam
 
         'Create new instance of all the check box and label controls
         chkmcma(intansopt) = New CheckBox
-        lblmcsaans(intansopt) = New Label
+        lblmcsaans(intansopt) = New wraplabel
 
         'Make the check box control of the size which can accomarade the boxes fully  
         chkmcma(intansopt).Size = New System.Drawing.Size(16 - 1, 14)
@@ -269,7 +269,7 @@ Partial Public Class frmexam
 
         'Create new instance of all the radio button and label controls
         rdomcsa(intansopt) = New RadioButton
-        lblmcsaans(intansopt) = New Label
+        lblmcsaans(intansopt) = New wraplabel
 
         'Make the radio button control of the size which can accomarade the boxes fully  
         rdomcsa(intansopt).AutoSize = True
@@ -388,7 +388,7 @@ Partial Public Class frmexam
         shlen1 = Len(CStr(odrselrecord(1)))
 
         'Create the new instance of label control created
-        lblmcsaques = New Label
+        lblmcsaques = New wraplabel
         'The label will be placed 14 pixel to the right of question name caption in the left pane
         lblmcsaques.Location = New Point(15, 19)
         'set the size of the label control created based on length of the question

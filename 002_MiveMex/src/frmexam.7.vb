@@ -46,7 +46,7 @@ Partial Public Class frmexam
         ' result of Read().
         drques.Read()
         intind = Len(CStr(drques.Item(1)))   '(indexed field 1)
-        lblmcsaques = New Label
+        lblmcsaques = New wraplabel
         lblmcsaques.Location = New Point(15, 19)
         lblmcsaques.Size = New Size(intind, intind)
         lblmcsaques.AutoSize = True

@@ -39,7 +39,7 @@ Partial Class frmsimlet
         Me.lbltime = New System.Windows.Forms.Label()
         Me.butexpln = New System.Windows.Forms.Button()
         Me.panelsimletinstr = New System.Windows.Forms.Panel()
-        Me.lblsimletques = New System.Windows.Forms.Label()
+        Me.lblsimletques = New wraplabel()
         Me.lblsimlet = New System.Windows.Forms.Label()
         Me.panelansoption = New System.Windows.Forms.Panel()
         Me.lblselquesnum = New System.Windows.Forms.Label()

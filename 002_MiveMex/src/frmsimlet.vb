@@ -428,7 +428,7 @@ Public Class frmsimlet
         drsubq.Close()
 
         'Create Lbl ctrl for simlet sub question
-        lbltestsimsubques = New Label()
+        lbltestsimsubques = New wraplabel()
         lbltestsimsubques.AutoSize = True
         lbltestsimsubques.Size = New Size(39, 13)
         ' The label is placed 25 px below lblselquesnum. With that label at top 14 and height 16,
