@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmcustomizeques
 
-    Dim chkcust() As CheckBox
+    Dim chkcust() As CheckBox = New CheckBox() {}
 
     Private Sub getconn()
 
