@@ -94,23 +94,31 @@ Partial Class MyApplication
             Dim req As HttpWebRequest = CType(HttpWebRequest.Create(New System.Uri("https://www.errorreports.example/SendLogFile.php")), HttpWebRequest)
             ' Ampersands become "#" so the log text stays in one "log" form field instead of being
             ' split into extra fields.
-            Dim postData As String = "log=" & data.Replace("&", "#")
+            Dim postData As String = "log=" & WebUtility.UrlEncode(data.Replace("&", "#"))
             Dim byteArray As Byte() = System.Text.Encoding.UTF8.GetBytes(postData)
 
             req.Method = "POST"
             req.ContentType = "application/x-www-form-urlencoded"
-            Dim dataStream As Stream = req.GetRequestStream()
-            dataStream.Write(byteArray, 0, byteArray.Length)
-            dataStream.Close()
+            Try
+                Using dataStream As Stream = req.GetRequestStream()
+                    dataStream.Write(byteArray, 0, byteArray.Length)
+                    dataStream.Close()
+                End Using
 
-            Dim resp As WebResponse = req.GetResponse()
-            dataStream = resp.GetResponseStream()
-            Dim reader As New StreamReader(dataStream)
-            Dim responseFromServer As String = reader.ReadToEnd()
+                Using resp As WebResponse = req.GetResponse()
+                    Using dataStream As Stream = resp.GetResponseStream()
+                        Using reader As New StreamReader(dataStream)
+                            Dim responseFromServer As String = reader.ReadToEnd()
 
-            reader.Close()
-            dataStream.Close()
-            resp.Close()
+                            reader.Close()
+                        End Using
+                        dataStream.Close()
+                    End Using
+                    resp.Close()
+                End Using
+            Catch ex As WebException
+                Return False
+            End Try
             Return True
         Else
             Return False
