@@ -234,20 +234,17 @@ Public Class frmcandresults
                     Dim byteArray As Byte() = Encoding.UTF8.GetBytes(postData)
                     request.Method = "POST"
                     request.ContentType = "application/x-www-form-urlencoded"
-                    Dim xdataStream As Stream = request.GetRequestStream()
-                    xdataStream.Write(byteArray, 0, byteArray.Length)
-                    xdataStream.Close()
-                    Dim response As WebResponse = request.GetResponse()
-                    xdataStream = response.GetResponseStream()
-
-                    Dim xdataReader As New StreamReader(xdataStream)
-                    Dim strresp As String = xdataReader.ReadToEnd()
-                    xdataReader.Close()
-
-                    xdataStream.Close()
+                    Using xdataStream As Stream = request.GetRequestStream()
+                        xdataStream.Write(byteArray, 0, byteArray.Length)
+                    End Using
+                    Dim strresp As String
+                    Using response As WebResponse = request.GetResponse()
+                        Using xdataReader As New StreamReader(response.GetResponseStream())
+                            strresp = xdataReader.ReadToEnd()
+                        End Using
+                    End Using
                     ' The service's reply text is shown to the user as it arrives.
                     MsgBox(strresp)
-                    response.Close()
                 Else
                     MsgBox("You need internet to use this feature", MsgBoxStyle.Information, "No internet connection")
 
