@@ -70,7 +70,7 @@ Public Class frmcustomizeques
 
         For i = 0 To datagrdcustomize.Rows.Count - 1
 
-            cmd = New OleDbCommand("select count(Qid) from Questions where CatInd=" & datagrdcustomize.Rows(i).Cells(0).Value, con)
+            cmd = New OleDbCommand("select count(Qid) from Questions where CatInd=" & datagrdcustomize.Rows(i).Cells(0).Tag, con)
             rs = cmd.ExecuteReader
             rs.Read()
             Dim r As Integer = rs.Item(0)
