@@ -189,13 +189,8 @@ Partial Public Class frmexam
     ''' Only the Top values change.
     ''' </summary>
     Private Sub vscrques_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim i, revquscnt, quscnt As Integer
+        Dim i, revquscnt, quscnt, anscnt As Integer
         If strQuestType = "S" Or strQuestType = "M" Then
-            If gblnrevbutclk Then
-                ' intansopt must be at least 1, because the explanation goes 20 px below option
-                ' intansopt - 1.
-                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
-            End If
             If strQuestType = "S" Then
                 For i = 0 To intansopt - 1
                     If i = 0 Then
@@ -241,6 +236,11 @@ Partial Public Class frmexam
 
                 Next i
             End If
+            If gblnrevbutclk Then
+                ' intansopt must be at least 1, because the explanation goes 20 px below option
+                ' intansopt - 1.
+                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
+            End If
         ElseIf strQuestType = "TL" Then
             ' Testlet parts stack with no gap between them.
             lbltestletques.Top = lbltestletquesdes.Top + lbltestletquesdes.Height
@@ -267,16 +267,24 @@ Partial Public Class frmexam
             If gblnrevbutclk Then
                 revquscnt = 0
                 quscnt = 0
+                anscnt = 0
                 For i = 0 To 9
                     If lbldragtype2qus(i).Visible = True Then
                         quscnt = quscnt + 1
+                    End If
+                    If lbldragtype2ans(i).Visible = True Then
+                        anscnt = anscnt + 1
                     End If
                 Next i
 
                 ' Needs at least one visible question label. The answer review loop is folded into
                 ' the same pass, and each answer row reads only earlier answer rows and question
                 ' row 0.
-                lblcoransrev.Top = lbldragtype2qus(quscnt - 1).Top + lbldragtype2qus(quscnt - 1).Height + 10
+                If anscnt > quscnt Then
+                    lblcoransrev.Top = lbldragtype2ans(anscnt - 1).Top + lbldragtype2ans(anscnt - 1).Height + 10
+                Else
+                    lblcoransrev.Top = lbldragtype2qus(quscnt - 1).Top + lbldragtype2qus(quscnt - 1).Height + 10
+                End If
                 For i = 0 To 9
                     If lbldragtype2qusrev(i).Visible = True Then
                         If i = 0 Then
