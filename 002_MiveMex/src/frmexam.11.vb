@@ -651,8 +651,8 @@ Partial Public Class frmexam
         ' The flag is True only while the modal exhibit dialog is open.
         mblnExhClk = True
 
-        frmexhibit.ShowDialog()
         frmexhibit.Text = "Exhibit"
+        frmexhibit.ShowDialog()
 
         mblnExhClk = False
 
@@ -665,9 +665,9 @@ Partial Public Class frmexam
 
         Dim fchtml As New frmhtmlflashcard
 
-        fchtml.ShowDialog()
-
         fchtml.Text = "Flash Card"
+
+        fchtml.ShowDialog()
 
     End Sub
 
@@ -756,6 +756,7 @@ Startofsub:
             ' ([Index] > 19) returns Index 20 again, if that row still passes the active filter.
             ' mintrevquessno was lowered just above and is raised again on the second pass, so its
             ' net value stays the same.
+            rdquesids.Close()
             GoTo Startofsub
 
         End If
