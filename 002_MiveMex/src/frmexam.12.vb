@@ -72,6 +72,7 @@ Partial Class frmexam
             ' Label 2 runs the whole step again with the index raised by one, so the next "[Index]
             ' < ?" query can return the question just left and show it again rather than leaving
             ' the screen empty.
+            reader.Close()
             GoTo 2
         End If
         reader.Close()
