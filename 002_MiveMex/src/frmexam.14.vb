@@ -48,6 +48,7 @@ Partial Public Class frmexam
                     lblmcsaans(intcursincounter).BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(106, Byte), Integer))
                 End If
             End If
+            reader.Close()
             intcursincounter += 1
         Loop
         dtrAnsId.Close()
