@@ -377,7 +377,11 @@ Partial Public Class frmexam
             Dim inti As Integer
             For inti = 0 To UBound(chkmcma)
                 If inti = 0 Then
-                    lblmcsaans(inti).Top = lblmcsaques.Top + lblmcsaques.Height + 10
+                    If pictestletques.Visible = True Then
+                        lblmcsaans(inti).Top = pictestletques.Top + pictestletques.Height + 10
+                    Else
+                        lblmcsaans(inti).Top = lblmcsaques.Top + lblmcsaques.Height + 10
+                    End If
                     chkmcma(inti).Top = lblmcsaans(inti).Top + 5
                 Else
                     lblmcsaans(inti).Top = lblmcsaans(inti - 1).Top + lblmcsaans(inti - 1).Height + 5
@@ -397,14 +401,15 @@ Partial Public Class frmexam
     End Sub
 
     ''' <summary>
-    ''' Maximized-mode counterpart of setscreenfor_dragtype2questions. Here the correct-answer block
-    ''' is placed only below the last question, without comparing it with the answer column.
+    ''' Maximized-mode counterpart of setscreenfor_dragtype2questions. Here too the correct-answer
+    ''' block is placed below whichever column ends lower.
     ''' </summary>
     Private Sub setscreenfor_dragtype2quesinmaxmode()
 
         Dim inti As Integer
         Dim coun As Integer = 0
         Dim intqus As Integer = 0
+        Dim intans As Integer = 0
 
         panelques.VerticalScroll.Value = 0
         assignwidthandheight_todragtype2ctls()
@@ -429,13 +434,17 @@ Partial Public Class frmexam
                 Else
                     lbldragtype2ans(inti).Top = lbldragtype2ans(inti - 1).Top + lbldragtype2ans(inti - 1).Height + 10
                 End If
-
+                intans = intans + 1
             End If
         Next
 
         If gblnrevbutclk = True Then
             lblcoransrev.MaximumSize = New Size(panelques.Width - 50, 0)
-            lblcoransrev.Top = lbldragtype2qus(intqus - 1).Top + lbldragtype2qus(intqus - 1).Height + 10
+            If intans > intqus Then
+                lblcoransrev.Top = lbldragtype2ans(intans - 1).Top + lbldragtype2ans(intans - 1).Height + 10
+            Else
+                lblcoransrev.Top = lbldragtype2qus(intqus - 1).Top + lbldragtype2qus(intqus - 1).Height + 10
+            End If
 
 
             For inti = 0 To 9
