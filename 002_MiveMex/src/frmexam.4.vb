@@ -176,7 +176,7 @@ Partial Public Class frmexam
         cmdchkansmatch.Parameters.AddWithValue("@Qid", gintqid)
         dratread = cmdchkansmatch.ExecuteReader()
         While dratread.Read = True
-            If dratread("AnsSrno") <> dratread("AnsSel") Then
+            If IsDBNull(dratread("AnsSel")) OrElse dratread("AnsSrno") <> dratread("AnsSel") Then
                 blnallansmatch = False
                 Exit While
             End If
