@@ -424,8 +424,8 @@ Partial Public Class frmexam
 
     Private Sub settooltipfordragtypeanswers()
         Dim intindex As Integer
-        ' Covers only slots 0 to 9, so slots 10 and 11 get no tooltip change.
-        For intindex = 0 To 9
+        ' Covers every answer slot, 0 to 11.
+        For intindex = 0 To UBound(lbldragtype2ans) - 1
             If lbldragtype2ans(intindex).Visible = True Then
                 If lbldragtype2ans(intindex).BackColor = Color.AliceBlue Then
                     ToolTip1.SetToolTip(lbldragtype2ans(intindex), "Please click and hold the mouse left button" & vbCrLf & "to view original content after drag-n-drop")
@@ -473,7 +473,7 @@ Partial Public Class frmexam
             ' shown.
             If IIf(IsDBNull(odrselrec("AnsRand")) = True, 0, odrselrec("AnsRand")) = 0 Then
                 'Generate a random order for every answer option
-                For shindex1 = 0 To shmax - 1
+                For shindex1 = shmin - 1 To shmax - 1
 pointerofgeneratingrandnum22:
                     'Initialise the random number generator
                     Randomize()
