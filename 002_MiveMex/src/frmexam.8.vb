@@ -101,6 +101,7 @@ Partial Public Class frmexam
                 rdr1.Read()
                 If rdr1.Item(0) = 0 Then
                     score = 0
+                    rdr1.Close()
                     Exit While
                 End If
                 rdr1.Close()
@@ -117,6 +118,11 @@ Partial Public Class frmexam
     Private Sub save_Simlettypequesans()
 
         Dim i, anssel As Integer
+
+        Dim cmdclr As New OleDbCommand("update Simlet_Ans set AnsSel=0 where Qid=? and SubQid=?", con)
+        cmdclr.Parameters.AddWithValue("@Qid", gintqid)
+        cmdclr.Parameters.AddWithValue("@SubQid", simsubqid)
+        cmdclr.ExecuteNonQuery()
 
         If simsubqtyp = "S" Then 'if subquestion type is single choice
 
@@ -185,6 +191,7 @@ Partial Public Class frmexam
                 rdr1.Read()
                 If rdr1.Item(0) = 0 Then
                     score = 0
+                    rdr1.Close()
                     Exit While
                 End If
                 rdr1.Close()
@@ -229,9 +236,9 @@ Partial Public Class frmexam
                 End If
                 tagvalstatic = tagvalstatic + 1
             End While
-            rdr.Close()
 
         End If
+        rdr.Close()
 
     End Sub
 
@@ -269,8 +276,8 @@ Partial Public Class frmexam
             If rdr.Item(0) = 0 Then 'if not insert else do not insert
                 cmd = New OleDbCommand("INSERT INTO BookMarkExam (QId) VALUES (" & gintqid & ")", con)
                 cmd.ExecuteNonQuery()
-                rdr.Close()
             End If
+            rdr.Close()
         ElseIf chkbookmarkques.CheckState = CheckState.Unchecked Then
             'if question is removed then remove from the table
             Dim cmd = New OleDbCommand("Delete from BookMarkExam where QId = " & gintqid, con)
