@@ -8,9 +8,6 @@ Partial Public Class frmexam
     Private Sub vscrques_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs)
         Dim intcnt, intcntrev, intcntvis As Integer
         If strQuestType = "S" Or strQuestType = "M" Then
-            If gblnrevbutclk Then
-                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
-            End If
             If strQuestType = "S" Then
                 For intcnt = 0 To intansopt - 1
                     If intcnt = 0 Then
@@ -52,6 +49,9 @@ Partial Public Class frmexam
                         End If
                     End If
                 Next
+            End If
+            If gblnrevbutclk Then
+                lblexplnrev.Top = lblmcsaans(intansopt - 1).Top + lblmcsaans(intansopt - 1).Height + 20
             End If
         ElseIf strQuestType = "TL" Then
             lbltestletques.Top = lbltestletquesdes.Top + lbltestletquesdes.Height
@@ -344,6 +344,7 @@ Partial Public Class frmexam
         ' Item(0) then throws. The QId must also fit in a Short.
         objrdrcrs.Read()
         Dim strqid As Short = objrdrcrs.Item(0)
+        objrdrcrs.Close()
         procto_dispquesandansoption(strqid)
         lblqid.Text = CStr(gintqid)
         disp_bookmarkedques()
@@ -381,6 +382,7 @@ Partial Public Class frmexam
             chkbookmarkques.CheckState = CheckState.Checked
             objrdr.Close()
         Else
+            objrdr.Close()
             MsgBox("Bookmarked questions are not available")
             gblnrevbookmarkques = False
             ' With no bookmarks, the review mode is switched off and the exam falls back to the
@@ -427,6 +429,7 @@ Partial Public Class frmexam
             strqid = objrdr.Item(1)
             objrdr.Close()
         Else
+            objrdr.Close()
             Dim strsqlind2 As String = "select * from QuestIds order by Index "
             Dim objcmdrdingunansquesnext2 As New OleDbCommand(strsqlind2, con)
             objrdr = objcmdrdingunansquesnext2.ExecuteReader
@@ -497,6 +500,7 @@ Partial Public Class frmexam
             strqid = objrdr.Item(1)
             objrdr.Close()
         Else
+            objrdr.Close()
             MsgBox("Incorrect answered questions are not available")
             Dim strsqlind2 As String = "select * from QuestIds order by Index "
             Dim objcmdrdingunansquesnext2 As New OleDbCommand(strsqlind2, con)
@@ -514,7 +518,7 @@ Partial Public Class frmexam
                 gblnrevincorrectques = False
             ElseIf gblnrevbutclk Then
                 gblnrevbutclk = False
-                Me.Dispose(False)
+                Me.Dispose()
                 frmgrade.Show()
                 Exit Sub
             End If
