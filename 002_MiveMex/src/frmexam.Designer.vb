@@ -133,7 +133,7 @@ Partial Class frmexam
         'mnuexit
         '
         Me.mnuexit.Name = "mnuexit"
-        Me.mnuexit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.E), System.Windows.Forms.Keys)
+        Me.mnuexit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
         Me.mnuexit.Size = New System.Drawing.Size(197, 22)
         Me.mnuexit.Text = "E&xit"
         '
@@ -213,7 +213,7 @@ Partial Class frmexam
         '
         'HelpProvider1
         '
-        Me.HelpProvider1.HelpNamespace = "D:\MiveMexs\MiveMex\bin\Debug\Help\Examsim.chm"
+        Me.HelpProvider1.HelpNamespace = System.IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "Help\Examsim.chm")
         '
         'lstsize
         '
