@@ -226,7 +226,7 @@ Public Class frmexamconf
             txtnoofexams.Focus()
             Exit Function
         End If
-        If (Val(txtnoofexams.Text) < ldefexams) And Val(txtnoofexams.Text) > 10 Then
+        If (Val(txtnoofexams.Text) > ldefexams) And Val(txtnoofexams.Text) > 10 Then
             MsgBox("Number of exams should be less than the default number of exams", MsgBoxStyle.Information, "Exams")
             validate_data = False
             txtnoofexams.Text = ""
@@ -440,11 +440,11 @@ Public Class frmexamconf
         reader.Read()
         'Again we have to make sure that the total number of exams are not increased than the default number of exams 
         Dim glnoexams As Integer = reader(1)
-        ' The text must convert to Int16 here, and this conversion sits outside the Try.
-        lnoofexam = CType(txtnoofqusperexam.Text, Int16)
         ' A per-exam count of zero makes the division Infinity or NaN, and the conversion to Int16
         ' then throws. The Catch swallows it and leaves the exam count unchanged.
         Try
+            ' The text must convert to Int16 here, and this conversion sits inside the Try.
+            lnoofexam = CType(txtnoofqusperexam.Text, Int16)
             ' Dividing two Int16 values with / gives a Double, and assigning it to Int16 rounds to
             ' the nearest whole number, with halves going to the even one. For example, 55
             ' questions at 10 per exam gives 5.5, which rounds to 6.
