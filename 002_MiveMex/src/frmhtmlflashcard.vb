@@ -50,7 +50,7 @@ Public Class frmhtmlflashcard
                 rdr1.Read()
                 ' Only the first row is read; with no row, the placeholder is replaced by an empty
                 ' string.
-                strexpln = rdr1(0)
+                strexpln = rdr1(0).ToString()
             End If
             rdr1.Close()
 
@@ -58,17 +58,13 @@ Public Class frmhtmlflashcard
 
             Dim StrFileName As String
             StrFileName = My.Application.Info.DirectoryPath & "\testexpln.html"
-            ' The file is overwritten only when it already exists; it is never created here.
-            If (System.IO.File.Exists(StrFileName)) = True Then
-                Dim objWriter As New System.IO.StreamWriter(StrFileName)
-                objWriter.Write(strrplc)
-                objWriter.Close()
-            End If
+            ' The file is overwritten when it exists and created when it does not.
+            Dim objWriter As New System.IO.StreamWriter(StrFileName)
+            objWriter.Write(strrplc)
+            objWriter.Close()
             WebBrowser1.Refresh()
             WebBrowser1.Navigate(My.Application.Info.DirectoryPath & "\testexpln.html")
         End If
-
-        AddHandler WebBrowser1.Document.Click, AddressOf WebBrowser1_click
     End Sub
     Private Sub DisplayHtml(ByVal strhtml As String)
         Dim strFilename As String
@@ -158,6 +154,7 @@ Public Class frmhtmlflashcard
 
     Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
         Dim strApp As HtmlDocument = Me.WebBrowser1.Document
+        AddHandler strApp.Click, AddressOf WebBrowser1_click
 
         ' Any other gstrfontcolor value leaves the page colours unchanged.
         If gstrfontcolor = "black" Then
