@@ -67,6 +67,7 @@ Public Class frmmode
         ' the menu from it. The array code reads rdoexam(0) and rdoexam(noofexams - 1), so at
         ' least one exam is assumed.
         noofexams = rd.Item(4)
+        rd.Close()
         createradiobut_forexams()
         If rdoexammode.Enabled = False Then
             For i = 0 To noofexams - 1
@@ -114,6 +115,7 @@ Public Class frmmode
                 rdofinalexam.Enabled = False
                 rdoexam(0).Checked = True
                 panelselexam.Enabled = False
+                panelselcategory.Enabled = False
             ElseIf rdoexammode.Checked = True Then
                 For i = 0 To noofexams - 1
                     rdoexam(i).Enabled = True
@@ -377,8 +379,11 @@ Public Class frmmode
 
         incorrquescount = fetch_incorrectques()
 
-        ' For multi-user sessions the rest of this method is skipped.
+        ' For multi-user sessions the panels are enabled (the categories only when more than the final
+        ' exam is allowed) and the rest of this method is skipped.
         If gblnmuser = True Then
+            panelselexam.Enabled = True
+            panelselcategory.Enabled = Not gblnenafexam
             check_multiusercond()
             Exit Sub
         End If
@@ -473,6 +478,7 @@ Public Class frmmode
             gintExamTime = rdrexamdet.Item(2)
             gstrexamcode = rdrexamdet.Item(6)
         End If
+        rdrexamdet.Close()
         If rdolearnmode.Checked = True Then
 
             Dim learnmodescreen As New frmsettings
@@ -825,7 +831,7 @@ Public Class frmmode
         End If
 
         ' The key filter allows only digits and control keys, so the text normally converts.
-        If CDbl(txtexamduration.Text) <= 0 Then
+        If Not IsNumeric(txtexamduration.Text) OrElse CDbl(txtexamduration.Text) <= 0 Then
             MsgBox("Please Specify the Time Properly", MsgBoxStyle.Information, "Exam TIme")
             boolok = False
             txtexamduration.Focus()
@@ -924,6 +930,7 @@ Public Class frmmode
             rdoexammode.Enabled = False
         End If
 
+        mnuexammode.DropDownItems.Clear()
         createradiobut_forexams()
 
         rdomode.Close()
@@ -951,6 +958,7 @@ Public Class frmmode
             gintExamTime = rdrexamdet.Item(2)
             gstrexamcode = rdrexamdet.Item(6)
         End If
+        rdrexamdet.Close()
         If rdolearnmode.Checked = True Then
 
             Dim learnmodescreen As New frmsettings
@@ -1141,6 +1149,7 @@ Public Class frmmode
 
         ' Attaches the same filter to the cell's editing control, so it also applies while a cell
         ' is being typed in.
+        RemoveHandler e.Control.KeyPress, AddressOf datagrdcustomize_KeyPress
         AddHandler e.Control.KeyPress, AddressOf datagrdcustomize_KeyPress
     End Sub
     Private Sub fetch_categorydet()
