@@ -79,23 +79,26 @@ Public Class frmmultiuserlogin
         Dim cursor As New OleDbCommand("select passwd,emailid from multiuser_login where candname=?", con)
         cursor.Parameters.AddWithValue("?", cbousername.Text)
         Dim rdr As OleDbDataReader = cursor.ExecuteReader
-        If rdr.HasRows Then
-            rdr.Read()
-            gstremailid = rdr(1)
-            If strpass = rdr(0) Then
-                check_passwd = True
-            Else
-                check_passwd = False
+        Try
+            If rdr.HasRows Then
+                rdr.Read()
+                gstremailid = rdr(1)
+                If strpass = rdr(0) Then
+                    check_passwd = True
+                Else
+                    check_passwd = False
+                End If
             End If
-        End If
-        rdr.Close()
+        Finally
+            rdr.Close()
+        End Try
     End Function
 
     Private Sub butcruseract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butcruseract.Click
         stredcr = "cr"
         Dim frm As New frmadminlogin
-        frm.ShowDialog()
         frm.StartPosition = FormStartPosition.CenterScreen
+        frm.ShowDialog()
     End Sub
 
     Private Sub cbousername_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbousername.GotFocus
@@ -107,8 +110,8 @@ Public Class frmmultiuserlogin
     Private Sub butedituseract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butedituseract.Click
         stredcr = "ed"
         Dim frm As New frmadminlogin
-        frm.ShowDialog()
         frm.StartPosition = FormStartPosition.CenterScreen
+        frm.ShowDialog()
     End Sub
 
     Private Sub frmmultiuserlogin_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
