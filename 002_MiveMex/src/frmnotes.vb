@@ -99,14 +99,13 @@ Public Class frmnotes
     Private Sub butdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butdel.Click
         Dim cmddel As OleDbCommand
 
-        ' The row is deleted before the text is checked; the check only picks which message is
+        ' The row is deleted first; the number of rows removed picks which message is
         ' shown.
         cmddel = New OleDbCommand("delete from User_Notes where Qid=" & gintqid, con)
-        cmddel.ExecuteNonQuery()
-        Dim strnotedel As String = txtnotes.Text
+        Dim intdeleted As Integer = cmddel.ExecuteNonQuery()
 
 
-        If strnotedel <> "" And strnotedel <> "Click here to add notes for this question" Then
+        If intdeleted > 0 Then
             MsgBox("User notes for question id " & gintqid & " is deleted")
             txtnotes.Text = ""
             Me.Close()
