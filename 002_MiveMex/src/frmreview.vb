@@ -89,9 +89,9 @@ Lab1:
                 show_bookmarkquesincolor(rst1("QID"))
                 check_attemptedques(rst1("QID"), strqtype)
                 check_answercorrect(rst1("QID"), strqtype)
+                intcount += 1
+                m_selectedrow += 1
             End If
-            intcount += 1
-            m_selectedrow += 1
             rst2.Close()
         Loop
         rst1.Close()
@@ -420,6 +420,7 @@ Lab1:
                 rst1.Read()
                 If rst1(0) = 0 Then
                     chk = False
+                    rst1.Close()
                     Exit Do
                 Else
                     rst1.Close()
@@ -651,8 +652,8 @@ lab1:
             rst.Read()
             strfromusersettings = rst(6)
             strfromusersettings1 = rst(0) & "#" & rst(1) & "#" & rst(2) & "#" & rst(3) & "#" & rst(4) & "#" & rst(5) & "#" & rst(6) & "#" & rst(7) & "#" & rst(8)
-            rst.Close()
         End If
+        rst.Close()
         Dim cmd1 As New OleDbCommand("select * from accpoint_wireless where qid=? and userstatus= Yes", con)
         cmd1.Parameters.AddWithValue("@qid", shqid)
         rst = cmd1.ExecuteReader()
