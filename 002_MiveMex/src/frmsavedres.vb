@@ -545,6 +545,12 @@ Public Class frmsavedres
         Dim d1out As OleDbCommand = New OleDbCommand("update DragNDrop1 set AnsSel=null", con)
         d1out.ExecuteNonQuery()
 
+        Dim wlout As OleDbCommand = New OleDbCommand("DELETE * from accpoint_wireless where userstatus=True", con)
+        wlout.ExecuteNonQuery()
+
+        Dim mfout As OleDbCommand = New OleDbCommand("DELETE * from accpoint_macfilter where userstatus=True", con)
+        mfout.ExecuteNonQuery()
+
     End Sub
 
     Private Sub butdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butdelete.Click
@@ -579,6 +585,7 @@ Public Class frmsavedres
                     reader = deletecmd.ExecuteReader()
                     reader.Read()
                     Dim strfname As String = reader("FileName")
+                    reader.Close()
                     Dim fname As String = App_path() & "\results\" & strfname
                     ' The database row is deleted even when the file is already gone.
                     If System.IO.File.Exists(fname) = True Then
@@ -596,7 +603,7 @@ Public Class frmsavedres
                         deletecmd.ExecuteNonQuery()
 
                     End If
-                    Me.dgsavedres.Rows.Remove(Me.dgsavedres.CurrentRow)
+                    Me.dgsavedres.Rows.Remove(Me.dgsavedres.Rows(inti))
 
                 End If
             End If
