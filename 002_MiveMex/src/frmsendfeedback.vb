@@ -108,29 +108,34 @@ Public Class frmsendfeedback
                 sRequest.ContentType = "application/x-www-form-urlencoded"
 
                 sStream = sRequest.GetRequestStream()
-                sStream.Write(buffer, 0, buffer.Length)
-
-                sStream.Close()
+                Try
+                    sStream.Write(buffer, 0, buffer.Length)
+                Finally
+                    sStream.Close()
+                End Try
 
                 'Get the response from server
 
                 sResponse = sRequest.GetResponse()
+                Try
 
-                sStream = sResponse.GetResponseStream()
+                    sStream = sResponse.GetResponseStream()
 
-                sReader = New StreamReader(sStream)
+                    sReader = New StreamReader(sStream)
 
-                'read the response data
+                    'read the response data
 
-                sData = sReader.ReadToEnd()
+                    sData = sReader.ReadToEnd()
 
-                'close the objects
+                    'close the objects
 
-                sReader.Close()
+                    sReader.Close()
 
-                sStream.Close()
-                MsgBox(sData)
-                sResponse.Close()
+                    sStream.Close()
+                    MsgBox(sData)
+                Finally
+                    sResponse.Close()
+                End Try
                 ' The form closes only after a reply is read. Any failure leaves it open with the
                 ' text kept.
                 Me.Close()
