@@ -34,6 +34,7 @@ Public Class frmsettings
 
         drquest.Read()
         intTotalQuest = drquest(0)
+        drquest.Close()
 
         lbltotalques.Text = intTotalQuest.ToString
 
@@ -199,6 +200,7 @@ Public Class frmsettings
 
                 inttotcustques = CType(drcust(0), Short)
             End If
+            drcust.Close()
 
 
         End If
@@ -294,7 +296,7 @@ Public Class frmsettings
                 validate_data = False
                 txtnoofques.Focus()
                 Exit Function
-            ElseIf Val(txtnoofques.Text) = 0 And Val(txtstartfrom.Text) = 0 Then
+            ElseIf Val(txtnoofques.Text) = 0 Then
                 MsgBox("Questions are not available", MsgBoxStyle.Information)
                 validate_data = False
                 Exit Function
