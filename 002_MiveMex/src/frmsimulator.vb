@@ -383,6 +383,7 @@ Public Class frmsimulator
                                             blnchk = True
                                         Else
                                             blnchk = False
+                                            Exit For
                                         End If
                                     End If
                                 Next
@@ -629,28 +630,29 @@ Public Class frmsimulator
     End Sub
     Private Sub butsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butsave.Click
         DeleteSimufile()
-        ' DeleteSimufile has just set every Simuresfilename to 'NA', so the lookup in
+        ' DeleteSimufile has just set this question's Simuresfilename to 'NA', so the lookup in
         ' saverestofile finds no row and always takes its Else branch, writing Sim_<qid>.txt.
         saverestofile()
         Me.Close()
     End Sub
     Public Sub DeleteSimufile()
         Dim strfilname As String
-        Dim cmpf2getofile As New OleDbCommand("select Simuresfilename from Simulator_Confpath where Simuresfilename<>'NA'", con)
+        Dim cmpf2getofile As New OleDbCommand("select Simuresfilename from Simulator_Confpath where Qid=? and Simuresfilename<>'NA'", con)
+        cmpf2getofile.Parameters.AddWithValue("?", gintqid)
         Dim drf2getofile As OleDbDataReader = cmpf2getofile.ExecuteReader
         While drf2getofile.Read
             strfilname = drf2getofile(0)
             Dim ofilepath As String = App_path() & "\Simures\" & strfilname & ".txt"
             If (File.Exists(ofilepath)) Then
-                ' Removes the result file of every question, not only the current one, before all
-                ' names are set to 'NA'.
+                ' Removes the result file of the current question before its name is set to 'NA'.
                 File.Delete(ofilepath)
             End If
         End While
 
         drf2getofile.Close()
         'code to delete file path and name of result file (sim.mdb) as it has been deleted from the folder
-        Dim cmfdel As New OleDbCommand("update Simulator_Confpath set Simuresfilename = 'NA'", con)
+        Dim cmfdel As New OleDbCommand("update Simulator_Confpath set Simuresfilename = 'NA' where Qid=?", con)
+        cmfdel.Parameters.AddWithValue("?", gintqid)
         cmfdel.ExecuteNonQuery()
     End Sub
     ''' <summary>
