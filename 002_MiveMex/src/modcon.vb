@@ -277,6 +277,11 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
             End If
+            Dim intfreeques As Integer
+            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
+            If intfreeques < intMaxQuests Then
+                intMaxQuests = intfreeques
+            End If
 
             Dim cmdselectfromqueid As OleDbCommand
             Dim cmdselectfromques As OleDbCommand
@@ -320,11 +325,11 @@ Module modcon
                     rs1.Close()
                 End If
 
+                rs.Close()
                 ' The loop ends only once intMaxQuests distinct ids have been added to QuestIds.
                 If intCheckQues >= intMaxQuests Then
                     Exit Do
                 End If
-                rs.Close()
             Loop While 1 = 1
         Else
             proctodisp_quesinnormalorder(strTblName, intMaxQuests, intStartInd)
@@ -354,10 +359,15 @@ Module modcon
             rsfadvopt = cmdfetchadvopt.ExecuteReader
             If rsfadvopt.HasRows Then
                 rsfadvopt.Read()
-                intMinInd = rsfadvopt(0)
-                intMaxInd = rsfadvopt(1)
+                intMinInd = IIf(IsDBNull(rsfadvopt(0)), 0, rsfadvopt(0))
+                intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
             End If
             rsfadvopt.Close()
+            Dim intfreeques As Integer
+            intfreeques = fetch_freequescount(strtbl, intMinInd, intMaxInd)
+            If intfreeques < intMaxQuests Then
+                intMaxQuests = intfreeques
+            End If
             Dim cmdselectfromqueid As OleDbCommand
             Dim cmdselectfromques As OleDbCommand
             Dim cmdinsertintoqueid As OleDbCommand
@@ -390,10 +400,10 @@ Module modcon
                     rs1.Close()
                 End If
 
+                rs.Close()
                 If intCheckQues >= intMaxQuests Then
                     Exit Do
                 End If
-                rs.Close()
             Loop While 1 = 1
         Else
             procto_dispcustquesinnormalorder(strtbl)
@@ -493,8 +503,11 @@ Module modcon
 
                     cmdselectfromans = New OleDbCommand("SELECT Count (*) FROM Answers where [Index] = " & intAnsId & " and QId = " & intQid, con)
                     rs1 = cmdselectfromans.ExecuteReader
+                    rs1.Read()
+                    intAnsIndex = rs1(0)
+                    rs1.Close()
 
-                    If rs1.HasRows Then
+                    If intAnsIndex > 0 Then
                         ' Each answer Index is stored once per question. Repeated draws are
                         ' ignored until intAnsCount distinct answers are in AnsIds.
                         cmdselectfromansids = New OleDbCommand("SELECT * FROM AnsIds where AnsId = " & intAnsId & " and QId = " & intQid, con)
@@ -511,15 +524,14 @@ Module modcon
                                 While rs6.Read()
                                     intIndex = rs6(0)
                                 End While
-                                rs6.Close()
                             End If
+                            rs6.Close()
                             intIndex = intIndex + 1
                             cmdinsertintoansids = New OleDbCommand("INSERT INTO AnsIds ([Index],AnsId,Qid) VALUES (" & intIndex & "," & intAnsId & "," & intQid & ")", con)
                             cmdinsertintoansids.ExecuteNonQuery()
                             intCheckAns = intCheckAns + 1
                         End If
                         rs2.Close()
-                        rs1.Close()
                     End If
                     If intCheckAns >= intAnsCount Then
                         Exit While
@@ -793,6 +805,11 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
             End If
+            Dim intfreeques As Integer
+            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
+            If intfreeques < intMaxQuests Then
+                intMaxQuests = intfreeques
+            End If
 
             Do
                 Randomize()
@@ -820,10 +837,10 @@ Module modcon
                     rs1.Close()
                 End If
 
+                rs.Close()
                 If intCheckQues >= intMaxQuests Then
                     Exit Do
                 End If
-                rs.Close()
             Loop While 1 = 1
 
         End If
@@ -843,6 +860,13 @@ Module modcon
         intrecCount = rs(0)
         rs.Close()
         Return intrecCount
+    End Function
+    'Counts the questions of strtbl with a QId from intfrom to intto that are not yet in QuestIds
+    Private Function fetch_freequescount(ByVal strtbl As String, ByVal intfrom As Short, ByVal intto As Short) As Integer
+        Dim cmdcount As New OleDbCommand("SELECT count(*) FROM " & strtbl & " where QId between ? and ? and QId not in (select QId from QuestIds)", con)
+        cmdcount.Parameters.AddWithValue("?", intfrom)
+        cmdcount.Parameters.AddWithValue("?", intto)
+        Return cmdcount.ExecuteScalar()
     End Function
     'Enhancement529
     Public Sub Fetchquesfor_categoryexam(ByVal strTblName As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean, ByVal intStartInd As Short)
@@ -866,6 +890,11 @@ Module modcon
                 intMinInd = IIf(IsDBNull(rsfadvopt(0)), 0, rsfadvopt(0))
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
+            End If
+            Dim intfreeques As Integer
+            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
+            If intfreeques < intMaxQuests Then
+                intMaxQuests = intfreeques
             End If
 
             Dim cmdselectfromqueid As OleDbCommand
@@ -900,10 +929,10 @@ Module modcon
                     rs1.Close()
                 End If
 
+                rs.Close()
                 If intCheckQues >= intMaxQuests Then
                     Exit Do
                 End If
-                rs.Close()
             Loop While 1 = 1
         Else
             proctodisp_quesinnormalorder_forcategory(strTblName, intMaxQuests, intStartInd)
