@@ -65,6 +65,12 @@ Public Class GradeTests
                           If QType(fr) = "TL" Then Press(buttestsimques(1)) : Press(buttestsimques(0))
                           fr.butnext.PerformClick()
                       Next
+                      ' The Explanation card fills its page with the question's explanation.
+                      Using card As New frmhtmlflashcard
+                          card.Show()
+                      End Using
+                      Dim page As String = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmhtmlflashcard).Assembly.Location), "testexpln.html"))
+                      Assert.Contains(Screens.Query("select Expln from Questions where QId=" & gintqid), page)
                       fr.butexit.PerformClick()
                   End Sub, AddressOf Drive)
         ' The nine others (not the S question), in exam order, each marked unanswered.

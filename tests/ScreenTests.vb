@@ -390,6 +390,13 @@ Public Class ScreenTests
         Assert.Equal(cases.Select(Function(c) c(2)), shown)
         Assert.Single(Application.OpenForms.OfType(Of frmmode)(), Function(f) f.Visible)
         Assert.Equal("10|70|900|90|300|2", Query("select NofQues||'|'||PassPercentage||'|'||MaxScore||'|'||MaxTime||'|'||BeginScore||'|'||Exams from AdminConfig"))
+        ' Pasted text that is no number leaves the exam count as it was when the box is left.
+        Using fc As New frmexamconf
+            fc.Show()
+            fc.txtnoofqusperexam.Text = "5x"
+            Raise(fc.txtnoofqusperexam, "OnLeave", EventArgs.Empty)
+            Assert.Equal("2", fc.txtnoofexams.Text)
+        End Using
     End Sub
 
     ' J8, exam side: the start screen's Clear buttons.
