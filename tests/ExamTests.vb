@@ -1,4 +1,4 @@
-' Inside the exam window (jobs J16-J19, J21-J23, J27): answering every question type and its
+' Inside the exam window: answering every question type and its
 ' dialogs, bookmarks, notes, show answer and reset, the review list, the clock, the display options
 ' and ending the exam. Each test starts behind the licence check on a fresh database and works the
 ' forms through their own buttons, menus and handlers; drags go through the program's own

@@ -1,4 +1,4 @@
-' After the exam (jobs J28, J31): the grade sheet grades every question by type on the exam scale
+' After the exam: the grade sheet grades every question by type on the exam scale
 ' (MaxScore) or the learn scale (per cent x 10), and the incorrect questions can be reviewed read-only.
 Imports MiveMex
 Imports MiveMex.modcon

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports MiveMex
 
-' J30: the grade sheet prints through the print dialog to the printer (CUPS' PDF printer here).
+' The grade sheet prints through the print dialog to the printer (CUPS' PDF printer here).
 Public Class PrintTests
     Inherits FreshScreens
 

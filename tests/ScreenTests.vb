@@ -1,5 +1,5 @@
 ' The screens around the exam: log in and out, accounts, exam configuration, the choice of exam or
-' learn session, help menus and saved results (jobs J2-J15, J26, J29, J32-J34). Each test starts
+' learn session, help menus and saved results. Each test starts
 ' behind the licence check on a fresh database and works the forms through their own buttons and menus.
 Imports System.IO
 Imports System.Reflection
@@ -124,7 +124,6 @@ End Class
 Public Class ScreenTests
     Inherits FreshScreens
 
-    ' J2
     <Fact>
     Public Sub LoginWritesTheNameAndOpensTheStartScreen()
         Dim su As New frmsingleuser
@@ -155,7 +154,7 @@ Public Class ScreenTests
         Assert.Equal("0", Query("select count(*) from Singuser_login"))
     End Sub
 
-    ' Issue 4: the login screen's product id is the product code, this machine's volume serial and
+    ' The login screen's product id is the product code, this machine's volume serial and
     ' its disk part (the last four characters of a disk serial Linux lists), the same on every run.
     <Fact>
     Public Sub ProductIdIsCodeVolumeAndDiskOnEveryRun()
@@ -174,7 +173,6 @@ Public Class ScreenTests
         Assert.Equal(If(serial Is Nothing, "AAAA", Right(serial, 4).Replace(" ", "")), ids(0).Substring(head.Length))
     End Sub
 
-    ' J3
     <Fact>
     Public Sub ExitEndsTheProgram()
         Dim fm As frmmode = Login()
@@ -203,7 +201,7 @@ Public Class ScreenTests
         Assert.Equal("Guest", gstrsuser)
     End Sub
 
-    ' J4: a wrong password is refused; a remembered one is filled in on the next login.
+    ' A wrong password is refused; a remembered one is filled in on the next login.
     <Fact>
     Public Sub MultiUserLoginChecksThePassword()
         Dim ml As frmmultiuserlogin = MultiUserLogin()
@@ -243,7 +241,7 @@ Public Class ScreenTests
         Assert.Equal("Exam2", MiveMex.My.Forms.frmexam.Text)
     End Sub
 
-    ' Issue 5: the account buttons open their screens only with the administrator's password.
+    ' The account buttons open their screens only with the administrator's password.
     <Fact>
     Public Sub AccountScreensNeedTheAdministratorPassword()
         Dim ml As frmmultiuserlogin = MultiUserLogin()
@@ -257,7 +255,7 @@ Public Class ScreenTests
         Assert.NotNull(OpenForm(Of frmeditremoveuseract)())
     End Sub
 
-    ' J5: the new account is offered on the login screen.
+    ' The new account is offered on the login screen.
     <Fact>
     Public Sub CreatedAccountIsOfferedAtLogin()
         Dim ml As frmmultiuserlogin = MultiUserLogin()
@@ -300,7 +298,6 @@ Public Class ScreenTests
         Assert.Equal("0", Query("select count(*) from multiuser_login"))
     End Sub
 
-    ' J6
     <Fact>
     Public Sub AccountsAreEditedAndRemoved()
         Dim ml As frmmultiuserlogin = MultiUserLogin()
@@ -329,7 +326,7 @@ Public Class ScreenTests
         Assert.Equal("1|bob|bob@example.org|new1,3|dave|dave@example.org|pw3", Query("select group_concat(candid||'|'||candname||'|'||emailid||'|'||passwd) from multiuser_login"))
     End Sub
 
-    ' J7: shows the stored values, "Show defaults" brings back AdminDef's, OK saves; the new start
+    ' Shows the stored values, "Show defaults" brings back AdminDef's, OK saves; the new start
     ' screen offers as many exams as 20 questions give at 5 a piece.
     <Fact>
     Public Sub ExamConfigurationIsSaved()
@@ -399,7 +396,7 @@ Public Class ScreenTests
         End Using
     End Sub
 
-    ' J8, exam side: the start screen's Clear buttons.
+    ' Exam side: the start screen's Clear buttons.
     <Fact>
     Public Sub StartScreenClearsBookmarkedAndIncorrectLists()
         Db.Execute("insert into BookMarkExam values (6); insert into incorrectquesexam values (11); insert into incorrectquesexam values (12)")
@@ -419,7 +416,7 @@ Public Class ScreenTests
         Assert.Equal("0|0", Query("select (select count(*) from BookMarkExam)||'|'||(select count(*) from incorrectquesexam)"))
     End Sub
 
-    ' J8, learn side: frmsettings' Clear buttons; the bookmarked choice then has nothing to take.
+    ' Learn side: frmsettings' Clear buttons; the bookmarked choice then has nothing to take.
     <Fact>
     Public Sub LearnSettingsClearBookmarkedAndIncorrectLists()
         Db.Execute("insert into BookMarkExam values (3); insert into incorrectques values (4)")
@@ -440,7 +437,7 @@ Public Class ScreenTests
         Assert.Null(OpenForm(Of frmexam)())
     End Sub
 
-    ' J9: Exam2 takes the second block of NofQues (10) questions.
+    ' Exam2 takes the second block of NofQues (10) questions.
     <Fact>
     Public Sub NumberedExamTakesItsBlockOfQuestions()
         Dim fm As frmmode = Login()
@@ -453,7 +450,6 @@ Public Class ScreenTests
         Assert.Equal(90, gintExamTime)
     End Sub
 
-    ' J10
     <Fact>
     Public Sub FinalExamDrawsFromTheWholeBank()
         Dim fm As frmmode = Login()
@@ -464,7 +460,7 @@ Public Class ScreenTests
         Assert.Equal("10|10|1", Query("select count(*)||'|'||count(distinct QId)||'|'||(min(QId)>=1 and max(QId)<=20) from QuestIds"))
     End Sub
 
-    ' J11: none bookmarked is refused; a question bookmarked in an exam is retaken, still bookmarked.
+    ' None bookmarked is refused; a question bookmarked in an exam is retaken, still bookmarked.
     <Fact>
     Public Sub BookmarkedExamRetakesTheBookmarkedQuestion()
         Dim bookmarked As Short
@@ -491,7 +487,7 @@ Public Class ScreenTests
         Assert.True(MiveMex.My.Forms.frmexam.chkbookmarkques.Checked)
     End Sub
 
-    ' J12: the questions left unanswered in Exam1 come back as the incorrect-questions exam.
+    ' The questions left unanswered in Exam1 come back as the incorrect-questions exam.
     <Fact>
     Public Sub IncorrectExamRetakesTheQuestionsGradedWrong()
         Answering(
@@ -507,7 +503,7 @@ Public Class ScreenTests
         Assert.Equal(10, gintExTotQues)
     End Sub
 
-    ' J13: three questions of category 1 from its second, all of category 4, in question order; 15 minutes.
+    ' Three questions of category 1 from its second, all of category 4, in question order; 15 minutes.
     <Fact>
     Public Sub CategoryExamTakesTheChosenRows()
         Dim fm As frmmode = Login()
@@ -549,7 +545,7 @@ Public Class ScreenTests
         Assert.Null(OpenForm(Of frmexam)())
     End Sub
 
-    ' J14: four questions from the third, in order; the bookmarked one is flagged in the session.
+    ' Four questions from the third, in order; the bookmarked one is flagged in the session.
     <Fact>
     Public Sub LearnSessionTakesTheChosenQuestions()
         Db.Execute("insert into BookMarkExam values (4)")
@@ -591,7 +587,7 @@ Public Class ScreenTests
         Assert.Null(OpenForm(Of frmexam)())
     End Sub
 
-    ' J15: Cancel keeps every question; Save keeps the ticked categories (2 and 4), which the session takes.
+    ' Cancel keeps every question; Save keeps the ticked categories (2 and 4), which the session takes.
     <Fact>
     Public Sub CustomisedSessionTakesTheTickedCategories()
         Login().butnext.PerformClick()
@@ -617,7 +613,7 @@ Public Class ScreenTests
         Assert.Equal(9, gintExTotQues)
     End Sub
 
-    ' J26: Help > About and Help > Register from the start screen, learn settings, exam, review and grade sheet.
+    ' Help > About and Help > Register from the start screen, learn settings, exam, review and grade sheet.
     <Fact>
     Public Sub HelpMenusOpenAboutAndRegister()
         Dim seen As New List(Of String)
@@ -663,7 +659,7 @@ Public Class ScreenTests
         Assert.Equal(Enumerable.Repeat({about, "User Registration"}, 5).SelectMany(Function(x) x), seen)
     End Sub
 
-    ' J29: the results file lists the exam's questions in order; its row goes to ResultsBrief; a
+    ' The results file lists the exam's questions in order; its row goes to ResultsBrief; a
     ' second save in the same second is refused.
     <Fact>
     Public Sub SavedResultHasItsFileAndOneRow()
@@ -686,7 +682,7 @@ Public Class ScreenTests
         Assert.Equal("0", Query("select count(*) from ResultsBrief"))
     End Sub
 
-    ' J32: the saved result reopens from its file on the grade sheet, whose Review opens a
+    ' The saved result reopens from its file on the grade sheet, whose Review opens a
     ' read-only exam; closing goes back through the list to the start screen.
     <Fact>
     Public Sub SavedResultReopensReadOnly()
@@ -720,7 +716,6 @@ Public Class ScreenTests
         Assert.Same(fm, OpenForm(Of frmmode)())
     End Sub
 
-    ' J33
     <Fact>
     Public Sub DeletedResultLosesFileAndRow()
         Dim file As String = Nothing
@@ -747,8 +742,8 @@ Public Class ScreenTests
     End Sub
 End Class
 
-' J34 ends in a request to the maker's report server, which the stand-in web server answers (it must
-' be running, as for WebTests).
+' Sending a candidate report ends in a request to the maker's report server, which the stand-in web
+' server answers (it must be running, as for WebTests).
 Public Class ReportWebTests
     Inherits FreshScreens
 

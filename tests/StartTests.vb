@@ -1,4 +1,4 @@
-' J1: the splash opens the database, reads the product code and asks the licence check, which refuses.
+' The splash opens the database, reads the product code and asks the licence check, which refuses.
 Public Class StartTests
     <Fact>
     Public Sub SplashAsksLicenceAndEnds()

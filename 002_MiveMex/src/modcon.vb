@@ -340,7 +340,6 @@ Module modcon
     '-------------------------------------------------------------------------------------------------------------------
     '                       Added for custom Random Order.
     '-------------------------------------------------------------------------------------------------------------------
-    'enhancement#691
     Public Sub fetch_custquest(ByVal strtbl As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean)
         If con.State = 0 Then
             con.Open()
@@ -783,7 +782,6 @@ Module modcon
         Dim cmdselectfromques As OleDbCommand
         Dim cmdinsertintoqueid As OleDbCommand
 
-        'enhancement378
         Dim intcntques As Integer
         intcntques = fetch_totalquesfrom_questable()
         If con.State = 0 Then
@@ -795,7 +793,6 @@ Module modcon
             Dim cmdfetchadvopt As OleDbCommand
             Dim rsfadvopt As OleDbDataReader
 
-            'enhancement378
             'earlier it is checking only kist table now it is checking total one.
             cmdfetchadvopt = New OleDbCommand("SELECT min(QId),max(QId) FROM " & strTblName & " where QID between " & intStartInd & " and " & intStartInd + intcntques - 1, con)
             rsfadvopt = cmdfetchadvopt.ExecuteReader
@@ -846,7 +843,6 @@ Module modcon
         End If
         RandAns(blnRandAns)
     End Sub
-    'Enhancement378
     Private Function fetch_totalquesfrom_questable() As Integer
         Dim rs As OleDbDataReader
         Dim cmdforcountques As OleDbCommand
@@ -868,7 +864,6 @@ Module modcon
         cmdcount.Parameters.AddWithValue("?", intto)
         Return cmdcount.ExecuteScalar()
     End Function
-    'Enhancement529
     Public Sub Fetchquesfor_categoryexam(ByVal strTblName As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean, ByVal intStartInd As Short)
         If con.State = 0 Then
             con.Open()
