@@ -8,7 +8,7 @@ Public Class frmeditremoveuseract
         populate_datagrid()
     End Sub
     Private Sub populate_datagrid()
-        Dim dada As OleDbDataAdapter
+        Dim adptr As OleDbDataAdapter
         Dim sql As String
 
         Dim dst As DataSet
@@ -16,10 +16,10 @@ Public Class frmeditremoveuseract
 
         sql = "SELECT candid,candname,emailid,passwd from multiuser_login order by candid"
 
-        dada = New OleDbDataAdapter(sql, con)
+        adptr = New OleDbDataAdapter(sql, con)
 
         dst = New DataSet
-        dada.Fill(dst, "multiuser_login")
+        adptr.Fill(dst, "multiuser_login")
 
 
         dgeditremuseract.DataSource = dst.Tables("multiuser_login").DefaultView

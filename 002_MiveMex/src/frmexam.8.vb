@@ -243,19 +243,19 @@ Partial Public Class frmexam
     End Sub
 
     Private Sub save_dragtype3ans()
-        Dim táge As String
+        Dim strdragans As String
         Dim ctr As Integer
         ' Exactly ten labels are examined, and hidden ones are skipped.
         For ctr = 0 To 9
             If lbldragtype2ans(ctr).Visible Then
-                táge = lbldragtype2ans(ctr).Text
+                strdragans = lbldragtype2ans(ctr).Text
                 ' Empty labels are not written, so their stored Anssel is left unchanged.
-                If táge <> "" Then
+                If strdragans <> "" Then
                     Dim cmd As OleDbCommand
                     ' The answer text goes in as a parameter. AnsInd is 1-based, so label 0 maps
                     ' to AnsInd 1.
                     cmd = New OleDbCommand("update DragNDrop1 set Anssel=? where Qid=" & gintqid & " and AnsInd=" & ctr + 1, con)
-                    cmd.Parameters.AddWithValue("@Anssel", táge)
+                    cmd.Parameters.AddWithValue("@Anssel", strdragans)
                     cmd.ExecuteNonQuery()
                 End If
             End If

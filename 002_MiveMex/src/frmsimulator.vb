@@ -393,10 +393,10 @@ Public Class frmsimulator
                     End If
 
                     If blnchk Then
-                        Dim imfarkissuc As New OleDbCommand("update Simulator_commands set CmdTyped =true where [Index]=? and Qid =?", con)
-                        imfarkissuc.Parameters.AddWithValue("?", ino)
-                        imfarkissuc.Parameters.AddWithValue("?", gintqid)
-                        imfarkissuc.ExecuteNonQuery()
+                        Dim cmdsetcmdtyped As New OleDbCommand("update Simulator_commands set CmdTyped =true where [Index]=? and Qid =?", con)
+                        cmdsetcmdtyped.Parameters.AddWithValue("?", ino)
+                        cmdsetcmdtyped.Parameters.AddWithValue("?", gintqid)
+                        cmdsetcmdtyped.ExecuteNonQuery()
 
                         ' The first matching line marks the command as typed, and the rest of the
                         ' file is skipped for this command.
