@@ -73,7 +73,6 @@ Public Class frmcustomizeques
             cmd = New OleDbCommand("select count(Qid) from Questions where CatInd=" & datagrdcustomize.Rows(i).Cells(0).Tag, con)
             rs = cmd.ExecuteReader
             rs.Read()
-            Dim r As Integer = rs.Item(0)
             datagrdcustomize.Rows(i).Cells(2).Value = rs.Item(0)
             rs.Close()
         Next

@@ -67,12 +67,7 @@ Partial Class MyApplication
 
         ElseIf result = DialogResult.Yes Then
 
-            Dim sorce As String = File.ReadAllText(fileName)
-
-            Dim errorreport As String = data
-
-
-            If SendErrorReport(errorreport) = True Then
+            If SendErrorReport(data) = True Then
                 MsgBox("Report Sent.", , "Send Error Report")
             Else
                 MsgBox("Internet connection was not Found", , "No Internet Connection")
