@@ -1055,7 +1055,7 @@ ch:
         objcheckfilename.Read()
         ' A second save in the same second gives the same file name and stops here.
         If objcheckfilename(0) <> 0 Then
-            MsgBox("Result already saved", 0, "Result")
+            MsgBox("Result already saved", MsgBoxStyle.OkOnly, "Result")
             objcheckfilename.Close()
             Exit Sub
         End If
@@ -1190,7 +1190,7 @@ ch:
             cmdsaveres.Parameters.AddWithValue("@Email_id", If(gstremailid, ""))
         End If
         cmdsaveres.ExecuteNonQuery()
-        MsgBox("Result Saved", 0, "Results")
+        MsgBox("Result Saved", MsgBoxStyle.OkOnly, "Results")
     End Sub
     ''' <summary>
     ''' Writes every answer id in AnsIds order, then each selected id.

@@ -70,7 +70,7 @@ Public Class frmmultiuserlogin
             End If
             Dim frm As New frmmode
             frm.Show()
-            Me.Dispose(0)
+            Me.Dispose(False)
         End If
     End Sub
 
@@ -118,7 +118,7 @@ Public Class frmmultiuserlogin
         Dim lblncancel As Boolean = e.Cancel
         If e.CloseReason = CloseReason.UserClosing Then
             If MsgBox("Do you want to exit?", MsgBoxStyle.YesNo, "Exit") = MsgBoxResult.Yes Then
-                Me.Dispose(0)
+                Me.Dispose(False)
                 Application.Exit()
                 lblncancel = False
 

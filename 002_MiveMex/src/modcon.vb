@@ -252,9 +252,8 @@ Module modcon
     'Below procedure is used to fetch the question from CertEngineDBase in random manner and display in question label
     'Part of blnrandquest Value
     Public Sub FetchQuest(ByVal strTblName As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean, ByVal intStartInd As Short)
-        ' State 0 is ConnectionState.Closed. The connection may have been closed since
-        ' procto_accdatabase ran.
-        If con.State = 0 Then
+        ' The connection may have been closed since procto_accdatabase ran.
+        If con.State = ConnectionState.Closed Then
             con.Open()
         End If
         ''Check if Questions to be picked up randomly
@@ -341,7 +340,7 @@ Module modcon
     '                       Added for custom Random Order.
     '-------------------------------------------------------------------------------------------------------------------
     Public Sub fetch_custquest(ByVal strtbl As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean)
-        If con.State = 0 Then
+        If con.State = ConnectionState.Closed Then
             con.Open()
         End If
         ''Check if Questions to be picked up randomly
@@ -784,7 +783,7 @@ Module modcon
 
         Dim intcntques As Integer
         intcntques = fetch_totalquesfrom_questable()
-        If con.State = 0 Then
+        If con.State = ConnectionState.Closed Then
             con.Open()
         End If
         ' Only the random branch exists here. When blnRandQuest is False, nothing is added to
@@ -865,7 +864,7 @@ Module modcon
         Return cmdcount.ExecuteScalar()
     End Function
     Public Sub Fetchquesfor_categoryexam(ByVal strTblName As String, ByVal intMaxQuests As Short, ByVal blnRandQuest As Boolean, ByVal blnRandAns As Boolean, ByVal intStartInd As Short)
-        If con.State = 0 Then
+        If con.State = ConnectionState.Closed Then
             con.Open()
         End If
         ''Check if Questions to be picked up randomly
