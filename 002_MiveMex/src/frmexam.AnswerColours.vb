@@ -36,7 +36,7 @@ Partial Public Class frmexam
                     If checksingtypeansin_resmode(sin_typansid) = False Then
                         ' Only answers the user actually selected are coloured; unselected labels
                         ' keep their current colour.
-                        lblmcsaans(intcursincounter).BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(106, Byte), Integer))
+                        lblmcsaans(intcursincounter).BackColor = Color.FromArgb(255, 106, 106)
 
                     Else
                         lblmcsaans(intcursincounter).BackColor = Color.PaleGreen
@@ -45,7 +45,7 @@ Partial Public Class frmexam
                 ' This runs after the result-mode check, so when both flags are true the review
                 ' colour replaces the result colour.
                 If gblnrevbutclk = True Then
-                    lblmcsaans(intcursincounter).BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(106, Byte), Integer))
+                    lblmcsaans(intcursincounter).BackColor = Color.FromArgb(255, 106, 106)
                 End If
             End If
             reader.Close()
@@ -87,7 +87,7 @@ Partial Public Class frmexam
                 dtr = cmd.ExecuteReader
                 dtr.Read()
                 If dtr(0) <> dtr1(0) Then
-                    rdotestsim(intcurscrationcounter2).BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(106, Byte), Integer))
+                    rdotestsim(intcurscrationcounter2).BackColor = Color.FromArgb(255, 106, 106)
                 Else
                     rdotestsim(intcurscrationcounter2).BackColor = Color.PaleGreen
                 End If
@@ -132,7 +132,7 @@ Partial Public Class frmexam
                 dtr = cmd.ExecuteReader
                 dtr.Read()
                 If dtr(0) <> dtr1(0) Then
-                    chktestsim(intcurscrationcounter).BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(106, Byte), Integer))
+                    chktestsim(intcurscrationcounter).BackColor = Color.FromArgb(255, 106, 106)
                 Else
                     chktestsim(intcurscrationcounter).BackColor = Color.PaleGreen
                 End If
