@@ -276,11 +276,7 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
             End If
-            Dim intfreeques As Integer
-            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
-            If intfreeques < intMaxQuests Then
-                intMaxQuests = intfreeques
-            End If
+            intMaxQuests = Math.Min(intMaxQuests, fetch_freequescount(strTblName, intMinInd, intMaxInd))
 
             Dim cmdselectfromqueid As OleDbCommand
             Dim cmdselectfromques As OleDbCommand
@@ -361,11 +357,7 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
             End If
             rsfadvopt.Close()
-            Dim intfreeques As Integer
-            intfreeques = fetch_freequescount(strtbl, intMinInd, intMaxInd)
-            If intfreeques < intMaxQuests Then
-                intMaxQuests = intfreeques
-            End If
+            intMaxQuests = Math.Min(intMaxQuests, fetch_freequescount(strtbl, intMinInd, intMaxInd))
             Dim cmdselectfromqueid As OleDbCommand
             Dim cmdselectfromques As OleDbCommand
             Dim cmdinsertintoqueid As OleDbCommand
@@ -801,11 +793,7 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
             End If
-            Dim intfreeques As Integer
-            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
-            If intfreeques < intMaxQuests Then
-                intMaxQuests = intfreeques
-            End If
+            intMaxQuests = Math.Min(intMaxQuests, fetch_freequescount(strTblName, intMinInd, intMaxInd))
 
             Do
                 Randomize()
@@ -885,11 +873,7 @@ Module modcon
                 intMaxInd = IIf(IsDBNull(rsfadvopt(1)), 0, rsfadvopt(1))
                 rsfadvopt.Close()
             End If
-            Dim intfreeques As Integer
-            intfreeques = fetch_freequescount(strTblName, intMinInd, intMaxInd)
-            If intfreeques < intMaxQuests Then
-                intMaxQuests = intfreeques
-            End If
+            intMaxQuests = Math.Min(intMaxQuests, fetch_freequescount(strTblName, intMinInd, intMaxInd))
 
             Dim cmdselectfromqueid As OleDbCommand
             Dim cmdselectfromques As OleDbCommand

@@ -97,19 +97,12 @@ Partial Class MyApplication
             Try
                 Using dataStream As Stream = req.GetRequestStream()
                     dataStream.Write(byteArray, 0, byteArray.Length)
-                    dataStream.Close()
                 End Using
 
                 Using resp As WebResponse = req.GetResponse()
-                    Using dataStream As Stream = resp.GetResponseStream()
-                        Using reader As New StreamReader(dataStream)
-                            Dim responseFromServer As String = reader.ReadToEnd()
-
-                            reader.Close()
-                        End Using
-                        dataStream.Close()
+                    Using reader As New StreamReader(resp.GetResponseStream())
+                        Dim responseFromServer As String = reader.ReadToEnd()
                     End Using
-                    resp.Close()
                 End Using
             Catch ex As WebException
                 Return False
