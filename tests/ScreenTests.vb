@@ -557,6 +557,7 @@ Public Class ScreenTests
         fs.chkrandques.Checked = False
         fs.txtexamduration.Text = "20"
         fs.butnext.PerformClick()
+        Assert.False(fs.IsHandleCreated)
         Assert.Same(MiveMex.My.Forms.frmexam, OpenForm(Of frmexam)())
         Assert.False(gblnExamMode)
         Assert.True(MiveMex.My.Forms.frmexam.butshowans.Enabled)

@@ -407,7 +407,7 @@ Public Class frmsettings
         Me.Cursor = Cursors.Default
 
 
-        Me.Dispose(False)
+        Me.Dispose()
     End Sub
 
 
