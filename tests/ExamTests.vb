@@ -334,6 +334,7 @@ Public Class ExamTests
                                    simlet = Ticked(rdotestsim)
                                    sl.butshowans.PerformClick()
                                    simlet &= "|" & Ticked(rdotestsim)
+                                   rdotestsim(0).Checked = True
                                    Press(buttestsimques(1))
                                    chktestsim(0).Checked = True
                                    sl.butreset.PerformClick()
@@ -356,9 +357,11 @@ Public Class ExamTests
         ' Simulator: Reset forgets the typed commands and the attempt.
         Assert.Equal("0", Screens.Query("select count(*) from Simulator_commands where QId=4 and CmdTyped"))
         Assert.Equal("0", Screens.Query("select count(*) from QuestIds where QId=4 and Attempted"))
-        ' Simlet: shown, hidden, then the ticked box reset (in the table as well).
+        ' Simlet: shown, hidden, then the ticked box reset (in the table as well); the reset
+        ' keeps sub-question 1's answer and its point.
         Assert.Equal("1||", simlet)
-        Assert.Equal("0", Screens.Query("select count(*) from Simlet_Ans where Qid=5 and AnsSel<>0"))
+        Assert.Equal("1:1", Screens.Query("select group_concat(SubQid || ':' || AnsSel) from Simlet_Ans where Qid=5 and AnsSel<>0"))
+        Assert.Equal("1,0", Screens.Query("select group_concat(score) from (select score from Simlet_SubQus where Qid=5 order by SubQid)"))
         ' Drag onto the picture: the answers shown, then every box back to its placeholder.
         Assert.Equal("Router,Firewall,Switch|Placeholder,Placeholder,Placeholder", placeholders)
         Assert.Equal("0,0,0", Screens.Query("select group_concat(AnsSel) from DragDropType1 where QID=6"))

@@ -831,9 +831,7 @@ Public Class frmsimlet
         'Set score to 0
         Dim cmdupscore As OleDbCommand
         Dim ctrupscore As Integer
-        ' The score is zeroed for every sub-question of gintqid, while AnsSel is cleared only for
-        ' the current sub-question.
-        cmdupscore = New OleDbCommand("update Simlet_SubQus set score=0 where Qid=" & gintqid, con)
+        cmdupscore = New OleDbCommand("update Simlet_SubQus set score=0 where Qid=" & gintqid & " and SubQid=" & simsubqid, con)
         ctrupscore = cmdupscore.ExecuteNonQuery
 
     End Sub
