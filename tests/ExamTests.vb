@@ -302,12 +302,24 @@ Public Class ExamTests
                 fe.butshowans.PerformClick()
                 ' A reset drag-and-drop answer is also gone from the table.
                 MoveTo(fe, "DT3")
+                ' Holding a drag low on the screen scrolls the question only as far as its end.
+                fe.Height = 420
+                Application.DoEvents()
+                Assert.True(fe.panelques.VerticalScroll.Visible)
+                Cursor.Position = New Drawing.Point(300, 650)
+                Dim over As New DragEventArgs(New DataObject(lbldragtype2qus(0)), 0, 300, 650, DragDropEffects.Copy, DragDropEffects.Copy)
+                For i As Integer = 1 To 100
+                    Raise(lbldragtype2ans(0), "OnDragOver", over)
+                Next
                 Answer(fe, True)
                 fe.butnext.PerformClick()
                 fe.butprev.PerformClick()
                 Assert.Equal("Physical", lbldragtype2ans(0).Text)
                 fe.butreset.PerformClick()
+                ' Leaving the question takes all its drag labels off the panel.
+                Dim labels As Label() = lbldragtype2qus.Take(12).Concat(lbldragtype2ans.Take(12)).ToArray()
                 fe.butnext.PerformClick()
+                Assert.All(labels, Sub(l) Assert.Null(l.Parent))
             End Sub, AddressOf Drive)
         Assert.Equal(2, Enumerable.Count(shown, Function(s) s = "MiveMex|Do you want to reset the answer?"))
         Assert.Equal("0", Screens.Query("select count(*) from AnsSelected where QId=1"))

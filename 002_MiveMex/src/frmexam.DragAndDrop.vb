@@ -87,7 +87,7 @@ Partial Public Class frmexam
                     lbldragtype2qus(i).Text = drotherques.Item(1)
                     i = i + 1
                 Else
-                    lbldragtype2ans(i).Visible = False
+                    lbldragtype2qus(i).Visible = False
                 End If
             End While
         End If
@@ -265,45 +265,45 @@ Partial Public Class frmexam
         lblitem = CType(sender, System.Windows.Forms.Label)
         Dim intcursory As Integer
         ' Screen coordinates, not panel coordinates. Every band from 300 up scrolls 2 units per
-        ' DragOver event. For example, y = 650 moves Value from 40 to 42. Below 300 the value
-        ' snaps to 40.
+        ' DragOver event, stopping at Maximum. For example, y = 650 moves Value from 40 to 42.
+        ' Below 300 the value snaps to 40.
         intcursory = Cursor.Position.Y
         If panelques.VerticalScroll.Visible = True Then
             If intcursory >= 1000 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 900 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 800 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 700 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 600 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 543 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 500 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 400 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 300 Then
                 With panelques.VerticalScroll
-                    .Value = .Value + 2
+                    .Value = Math.Min(.Value + 2, .Maximum)
                 End With
             ElseIf intcursory >= 200 Then
                 panelques.VerticalScroll.Value = 40
@@ -383,10 +383,10 @@ Partial Public Class frmexam
             Next
         ElseIf strQuestType = "DT2" Or strQuestType = "DT3" Then
             panelques.Controls.Remove(lblmcsaques)
-            For i = 0 To 9
+            For i = 0 To 11
                 panelques.Controls.Remove(lbldragtype2qus(i))
             Next
-            For i = 0 To 9
+            For i = 0 To 11
                 panelques.Controls.Remove(lbldragtype2ans(i))
             Next
         ElseIf strQuestType = "TL" Then
